@@ -1,5 +1,5 @@
 Namespace GALRARIX.Options
-    <System.ComponentModel.Designer(GetType(General.NonResizeableDesigner))> _
+    <System.ComponentModel.Designer(GetType(Roller_Derby_Scoreboard_Pro.NonResizeableDesigner))> _
     Partial Friend Class ClockDirectionSelect
         Implements GALRARIX.CommonInterfaces.ISkipChildControls
 
