@@ -1,0 +1,27 @@
+Namespace Roller_Derby_Scoreboard_Pro
+' One skater of a team roster; only the name is kept.
+Public Class Player
+
+#Region " PROPERTIES AND FIELDS "
+    Private m_sName As String
+#End Region
+
+#Region " CONSTRUCTORS "
+    Public Sub New(ByVal Name As String)
+        m_sName = Name
+    End Sub
+#End Region
+
+#Region " PUBLIC INTERFACE "
+    Public Property Name() As String
+        Get
+            Return m_sName
+        End Get
+        Set(ByVal value As String)
+            m_sName = value
+        End Set
+    End Property
+#End Region
+
+End Class
+End Namespace
