@@ -158,6 +158,19 @@ Public Class RosterSelect
         Me.Size = m_oCurrentSize
         m_ChangingSize = False
     End Sub
+    ''' <summary>
+    ''' The name on top, the file name under it FileNameWidth wide, and the three buttons sharing
+    ''' that width in a row below. The control is exactly as big as its children.
+    ''' </summary>
+    Private Sub UpdateSize()
+        Dim lButtonWidth As Long = (m_lFileNameWidth - 12) \ 3
+        lblFile.SetBounds(3, lblName.Bottom + 3, m_lFileNameWidth, lblFile.Height)
+        cmdChange.SetBounds(3, lblFile.Bottom + 3, lButtonWidth, cmdChange.Height)
+        cmdEdit.SetBounds(cmdChange.Right + 6, cmdChange.Top, lButtonWidth, cmdEdit.Height)
+        cmdClear.SetBounds(cmdEdit.Right + 6, cmdChange.Top, lButtonWidth, cmdClear.Height)
+        m_oCurrentSize = New Size(Math.Max(lblName.Right, lblFile.Right), cmdChange.Bottom + 3)
+        UpdateControlSize()
+    End Sub
     Private Sub RosterChangedInternal(ByVal NewRoster As Roster)
         ' Nothing is replaced by an empty Roster, so m_oSelectedRoster is never Nothing after
         ' this.

@@ -106,6 +106,17 @@ Namespace GALRARIX.Options
             m_ChangingSize = False
         End Sub
 
+        ''' <summary>
+        ''' The list sits after a label column LabelWidth wide and is BoxWidth wide; the label is
+        ''' centred on the list's height. The control is exactly as big as the two.
+        ''' </summary>
+        Private Sub UpdateSize()
+            cboSetting.SetBounds(m_lLabelWidth, 0, m_lBoxWidth, cboSetting.Height)
+            lblName.Location = New Point(0, (cboSetting.Height - lblName.Height) \ 2)
+            m_oControlSize = New Size(m_lLabelWidth + m_lBoxWidth, cboSetting.Height)
+            UpdateControlSize()
+        End Sub
+
         Private Sub ClockDirectionSettingChanged(ByVal NewClockDirection As Timing.TimeKeeper.CountDirectionEnum)
             m_lClockDirectionSetting = NewClockDirection
 
