@@ -208,6 +208,7 @@ Namespace MD.Common
         Public Sub PlayOnce()
             m_IsLooping = False
             Try
+                m_oPlayer.Load()
                 m_oPlayer.Play()
             Catch ex As Exception
                 Debug.WriteLine("PlaySound: " & ex.Message)
@@ -217,6 +218,7 @@ Namespace MD.Common
         Public Sub PlayLooping()
             m_IsLooping = True
             Try
+                m_oPlayer.Load()
                 m_oPlayer.PlayLooping()
             Catch ex As Exception
                 Debug.WriteLine("PlaySound: " & ex.Message)
@@ -462,15 +464,14 @@ Namespace MD.Common
         End Sub
 
         ''' <summary>
-        ''' Scales each shape's location and size by Factor, as far as Specified asks (shapes are no controls,
-        ''' so WinForms' own scaling passes them by).
+        ''' Scales each shape's location and size by Factor when Specified scales the size (shapes are no controls,
+        ''' so WinForms' own scaling passes them by; a shape lies inside the scaled area, so its location scales
+        ''' with the size even where a top-level form's own location is left, as Mono passes Size alone).
         ''' </summary>
         Public Shared Sub ScaleShapes(ByVal Container As Microsoft.VisualBasic.PowerPacks.ShapeContainer, ByVal Factor As SizeF, ByVal Specified As BoundsSpecified)
             For Each s As Microsoft.VisualBasic.PowerPacks.Shape In Container.Shapes
-                If (Specified And BoundsSpecified.Location) <> 0 Then
-                    s.Location = New Point(CInt(s.Location.X * Factor.Width), CInt(s.Location.Y * Factor.Height))
-                End If
                 If (Specified And BoundsSpecified.Size) <> 0 Then
+                    s.Location = New Point(CInt(s.Location.X * Factor.Width), CInt(s.Location.Y * Factor.Height))
                     s.Size = New Size(CInt(s.Size.Width * Factor.Width), CInt(s.Size.Height * Factor.Height))
                 End If
             Next
