@@ -122,7 +122,10 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Application.DoEvents()
             Dim oPicture As New Bitmap(FormToPrint.ClientSize.Width, FormToPrint.ClientSize.Height)
             Using g As Graphics = Graphics.FromImage(oPicture)
-                g.CopyFromScreen(FormToPrint.PointToScreen(Point.Empty), Point.Empty, FormToPrint.ClientSize)
+                ' Only the part on the screen can be copied (X refuses a region past its edge); the rest stays blank.
+                Dim oArea As New Rectangle(FormToPrint.PointToScreen(Point.Empty), FormToPrint.ClientSize)
+                Dim oShown As Rectangle = Rectangle.Intersect(oArea, SystemInformation.VirtualScreen)
+                g.CopyFromScreen(oShown.Location, New Point(oShown.X - oArea.X, oShown.Y - oArea.Y), oShown.Size)
             End Using
             Return oPicture
         End Function
