@@ -115,9 +115,12 @@ Namespace GALRARIX.Options
 #End Region
 
         Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
-            For Each Child As Control In Controls
-                Child.Scale(factor)
-            Next
+            ' Mono scales a nested container twice, once for its location and once for its size: its parts scale once.
+            If (specified And BoundsSpecified.Size) <> 0 Then
+                For Each Child As Control In Controls
+                    Child.Scale(factor)
+                Next
+            End If
             MyBase.ScaleControl(factor, specified And BoundsSpecified.Location)
             UpdateSize()
         End Sub

@@ -155,10 +155,13 @@ Namespace GALRARIX.Options
 #End Region
 
         Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
-            lblName.Scale(factor)
-            txtKey.Scale(factor)
-            m_lBoxWidth = m_lBoxWidth * factor.Width
-            m_lLabelWidth = m_lLabelWidth * factor.Width
+            ' Mono scales a nested container twice, once for its location and once for its size: its parts scale once.
+            If (specified And BoundsSpecified.Size) <> 0 Then
+                lblName.Scale(factor)
+                txtKey.Scale(factor)
+                m_lBoxWidth = m_lBoxWidth * factor.Width
+                m_lLabelWidth = m_lLabelWidth * factor.Width
+            End If
             MyBase.ScaleControl(factor, specified And BoundsSpecified.Location)
             UpdateSize()
         End Sub

@@ -148,10 +148,13 @@ Namespace GALRARIX.Options
 #End Region
 
         Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
-            For Each Child As Control In Controls
-                Child.Scale(factor)
-            Next
-            m_oPictureSize = New Size(m_oPictureSize.Width * factor.Width, m_oPictureSize.Height * factor.Height)
+            ' Mono scales a nested container twice, once for its location and once for its size: its parts scale once.
+            If (specified And BoundsSpecified.Size) <> 0 Then
+                For Each Child As Control In Controls
+                    Child.Scale(factor)
+                Next
+                m_oPictureSize = New Size(m_oPictureSize.Width * factor.Width, m_oPictureSize.Height * factor.Height)
+            End If
             MyBase.ScaleControl(factor, specified And BoundsSpecified.Location)
             UpdateSize()
         End Sub

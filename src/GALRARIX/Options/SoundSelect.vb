@@ -170,10 +170,13 @@ Namespace GALRARIX.Options
 #End Region
 
         Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
-            For Each Child As Control In Controls
-                Child.Scale(factor)
-            Next
-            m_lFileNameWidth = m_lFileNameWidth * factor.Width
+            ' Mono scales a nested container twice, once for its location and once for its size: its parts scale once.
+            If (specified And BoundsSpecified.Size) <> 0 Then
+                For Each Child As Control In Controls
+                    Child.Scale(factor)
+                Next
+                m_lFileNameWidth = m_lFileNameWidth * factor.Width
+            End If
             MyBase.ScaleControl(factor, specified And BoundsSpecified.Location)
             UpdateSize()
         End Sub

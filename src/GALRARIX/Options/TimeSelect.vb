@@ -220,13 +220,16 @@ Namespace GALRARIX.Options
 #End Region
 
         Protected Overrides Sub ScaleControl(ByVal factor As System.Drawing.SizeF, ByVal specified As System.Windows.Forms.BoundsSpecified)
-            For Each Child As Control In Controls
-                Child.Scale(factor)
-            Next
-            m_lLabelWidth = m_lLabelWidth * factor.Width
-            m_lBoxWidthHours = m_lBoxWidthHours * factor.Width
-            m_lBoxWidthMinutes = m_lBoxWidthMinutes * factor.Width
-            m_lBoxWidthSeconds = m_lBoxWidthSeconds * factor.Width
+            ' Mono scales a nested container twice, once for its location and once for its size: its parts scale once.
+            If (specified And BoundsSpecified.Size) <> 0 Then
+                For Each Child As Control In Controls
+                    Child.Scale(factor)
+                Next
+                m_lLabelWidth = m_lLabelWidth * factor.Width
+                m_lBoxWidthHours = m_lBoxWidthHours * factor.Width
+                m_lBoxWidthMinutes = m_lBoxWidthMinutes * factor.Width
+                m_lBoxWidthSeconds = m_lBoxWidthSeconds * factor.Width
+            End If
             MyBase.ScaleControl(factor, specified And BoundsSpecified.Location)
             UpdateSize()
         End Sub
