@@ -8,18 +8,6 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class ControllerTests
 
 #Region "Helpers"
-    ''' <summary>A key pressed and released on the scoreboard, through its own handlers.</summary>
-    Private Shared Sub Key(ByVal Code As Keys)
-        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Code))
-        frmScoreboard.frmScoreboard_KeyUp(frmScoreboard, New KeyEventArgs(Code))
-    End Sub
-
-    ''' <summary>Game time shown, a new game (clocks stopped, penalties empty).</summary>
-    Private Shared Sub Fresh()
-        frmScoreboard.NewGame()
-        If frmScoreboard.ShowClockTime Then frmScoreboard.ShowClockTime = False
-    End Sub
-
     ''' <summary>Whether the penalty display counts down: shown rounded up, its text changes within 1.1 s.</summary>
     Private Shared Function Counts(ByVal Display As Control) As Boolean
         Dim Before As String = Display.Text
@@ -48,7 +36,7 @@ Public Class ControllerTests
     <Fact>
     Public Sub Penalties_KeysAndListButtons()
         Ui.Run(Sub()
-                   Fresh()
+                   Ui.Fresh()
                    Dim Display As Control = frmScoreboard.ledtPenaltyTimeHome1
                    Ui.Press(Display, Keys.O)
                    Ui.Press(Display, Keys.O)
@@ -81,7 +69,7 @@ Public Class ControllerTests
                        Assert.Equal("", Ctl.ledtPenaltyTimeVisitor1.Text)
                    Finally
                        Ctl.Hide()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -93,7 +81,7 @@ Public Class ControllerTests
                    Dim OldAmount As TimeSpan = SBOptions.Time("PenaltyTimeIncrementAmount")
                    Try
                        SBOptions.Time("PenaltyTimeIncrementAmount") = New TimeSpan(0, 0, 30)
-                       Fresh()
+                       Ui.Fresh()
                        Dim Display As Control = frmScoreboard.ledtPenaltyTimeVisitor2
                        Ui.Press(Display, Keys.O)
                        Assert.Equal("0:30", Display.Text)
@@ -106,7 +94,7 @@ Public Class ControllerTests
                        Assert.Equal("0:58", Display.Text)
                    Finally
                        SBOptions.Time("PenaltyTimeIncrementAmount") = OldAmount
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -120,31 +108,31 @@ Public Class ControllerTests
                    Dim Display As Control = frmScoreboard.ledtPenaltyTimeHome2
                    Try
                        SBOptions.Text("StartStopPenaltiesWithJam") = "1"
-                       Fresh()
+                       Ui.Fresh()
                        Ui.Press(Display, Keys.O)
-                       Key(Keys.S)
+                       Ui.Key(Keys.S)
                        Assert.False(Counts(Display))
-                       Key(Keys.J)
+                       Ui.Key(Keys.J)
                        Assert.True(Counts(Display))
-                       Key(Keys.J)
+                       Ui.Key(Keys.J)
                        Assert.False(Counts(Display))
 
                        SBOptions.Text("StartStopPenaltiesWithJam") = "0"
-                       Key(Keys.S)
-                       Key(Keys.J)
-                       Key(Keys.J)
+                       Ui.Key(Keys.S)
+                       Ui.Key(Keys.J)
+                       Ui.Key(Keys.J)
                        Assert.True(frmScoreboard.hPeriodTime.Running)
                        Assert.True(Counts(Display))
-                       Key(Keys.S)
+                       Ui.Key(Keys.S)
                        Assert.False(Counts(Display))
 
                        SBOptions.Text("BottomDisplay") = CStr(BottomDisplayEnum.JammersTOL)
-                       Key(Keys.S)
+                       Ui.Key(Keys.S)
                        Assert.False(Counts(Display))
                    Finally
                        SBOptions.Text("StartStopPenaltiesWithJam") = OldWithJam
                        SBOptions.Text("BottomDisplay") = OldBottom
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -156,7 +144,7 @@ Public Class ControllerTests
                    Dim Ctl As frmController = frmController
                    Ctl.Show()
                    Try
-                       Fresh()
+                       Ui.Fresh()
                        Ctl.tsPenaltyEditTime.Time = New TimeSpan(0, 1, 0)
                        Ctl.btnNewPenaltyHome.PerformClick()
                        Ctl.btnNewPenaltyVisitor.PerformClick()
@@ -178,7 +166,7 @@ Public Class ControllerTests
                        Assert.Equal("0:20", frmScoreboard.ledtPenaltyTimeVisitor1.Text)
                    Finally
                        Ctl.Hide()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -192,8 +180,8 @@ Public Class ControllerTests
                    Dim Ctl As frmController = frmController
                    Ctl.Show()
                    Try
-                       Fresh()
-                       Key(Keys.Insert)
+                       Ui.Fresh()
+                       Ui.Key(Keys.Insert)
                        Assert.Equal("1", Ctl.lednScoreHome.Text)
                        Assert.Equal(frmScoreboard.lblTeamNameVisitor.Text, Ctl.lblTeamNameVisitor.Text)
                        Assert.Equal(frmScoreboard.BackColor, Ctl.BackColor)
@@ -232,7 +220,7 @@ Public Class ControllerTests
                    Finally
                        frmHelp.Hide()
                        Ctl.Hide()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -245,7 +233,7 @@ Public Class ControllerTests
                    Dim Ctl As frmController = frmController
                    Ctl.Show()
                    Try
-                       Fresh()
+                       Ui.Fresh()
                        SBOptions.Text("BottomDisplay") = CStr(BottomDisplayEnum.JammersTOL)
                        Ctl.psBottom.CurrentPanel = Ctl.pspJammersTOL
                        Ctl.cboJammerNameHome.Items.Add("Alice Ace")
@@ -280,7 +268,7 @@ Public Class ControllerTests
                        Ctl.txtJammerNameHome.Text = ""
                        Ctl.txtJammerNameVisitor.Text = ""
                        Ctl.Hide()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub

@@ -8,12 +8,6 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class GameTests
 
 #Region "Helpers"
-    ''' <summary>A key pressed and released on the scoreboard, through its own handlers.</summary>
-    Private Shared Sub Key(ByVal Code As Keys)
-        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Code))
-        frmScoreboard.frmScoreboard_KeyUp(frmScoreboard, New KeyEventArgs(Code))
-    End Sub
-
     ''' <summary>
     ''' A click on a control screen button, as a user can make it: only while the button is enabled. The
     ''' control screen stays hidden (licence check), so PerformClick, which needs a visible button, can't.
@@ -22,12 +16,6 @@ Public Class GameTests
         If Target.Enabled Then
             GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
         End If
-    End Sub
-
-    ''' <summary>Game time shown and a new game, which also stops both clocks.</summary>
-    Private Shared Sub Fresh()
-        frmScoreboard.NewGame()
-        If frmScoreboard.ShowClockTime Then frmScoreboard.ShowClockTime = False
     End Sub
 
     Private Shared Function Sound(ByVal Field As String) As MD.Common.PlaySound
@@ -54,15 +42,15 @@ Public Class GameTests
     <Fact>
     Public Sub PeriodClock_StartStopReset()
         Ui.Run(Sub()
-                   Fresh()
-                   Key(Keys.S)
+                   Ui.Fresh()
+                   Ui.Key(Keys.S)
                    Ui.Pump(1500)
                    Assert.True(frmScoreboard.hPeriodTime.Running)
                    Assert.Equal("29:59", frmScoreboard.ledtPeriodTime.Text)
                    Assert.False(frmScoreboard.hJamTime.Running)
-                   Key(Keys.S)
+                   Ui.Key(Keys.S)
                    Assert.False(frmScoreboard.hPeriodTime.Running)
-                   Key(Keys.T)
+                   Ui.Key(Keys.T)
                    Assert.Equal("30:00", frmScoreboard.ledtPeriodTime.Text)
                End Sub)
     End Sub
@@ -71,19 +59,19 @@ Public Class GameTests
     <Fact>
     Public Sub JamClock_StartStopReset()
         Ui.Run(Sub()
-                   Fresh()
-                   Key(Keys.J)
+                   Ui.Fresh()
+                   Ui.Key(Keys.J)
                    Ui.Pump(1500)
                    Assert.True(frmScoreboard.hJamTime.Running)
                    Assert.True(frmScoreboard.hPeriodTime.Running)
                    Assert.Equal("1:59", frmScoreboard.ledtJamTime.Text)
-                   Key(Keys.J)
+                   Ui.Key(Keys.J)
                    Assert.False(frmScoreboard.hJamTime.Running)
                    Assert.True(frmScoreboard.hPeriodTime.Running)
-                   Key(Keys.R)
+                   Ui.Key(Keys.R)
                    Assert.Equal("2:00", frmScoreboard.ledtJamTime.Text)
                    Assert.Equal("2", frmScoreboard.lednJamNumber.Text)
-                   Fresh()
+                   Ui.Fresh()
                End Sub)
     End Sub
 
@@ -91,10 +79,10 @@ Public Class GameTests
     <Fact>
     Public Sub Scores_StepWithinRange()
         Ui.Run(Sub()
-                   Fresh()
-                   Key(Keys.Insert)
-                   Key(Keys.Insert)
-                   Key(Keys.Delete)
+                   Ui.Fresh()
+                   Ui.Key(Keys.Insert)
+                   Ui.Key(Keys.Insert)
+                   Ui.Key(Keys.Delete)
                    Click(frmController.btnScoreVisitorPlus1)
                    Click(frmController.btnScoreHomeMinus1)
                    Assert.Equal("1", frmScoreboard.lednScoreHome.Text)
@@ -104,7 +92,7 @@ Public Class GameTests
                    Click(frmController.btnScoreHomePlus1)
                    Assert.Equal("1", frmScoreboard.lednScoreHome.Text)
                    frmScoreboard.hScoreV.Value = "999"
-                   Key(Keys.Delete)
+                   Ui.Key(Keys.Delete)
                    Assert.Equal("999", frmScoreboard.lednScoreVisitor.Text)
                    Click(frmController.btnScoreVisitorMinus1)
                    Assert.Equal("998", frmController.lednScoreVisitor.Text)
@@ -115,21 +103,21 @@ Public Class GameTests
     <Fact>
     Public Sub PeriodAndJamNumber_StepWithinRange()
         Ui.Run(Sub()
-                   Fresh()
+                   Ui.Fresh()
                    Click(frmController.btnPeriodMinus1)
                    Click(frmController.btnJamNumberMinus1)
                    Assert.Equal("1", frmScoreboard.lednPeriod.Text)
                    Assert.Equal("1", frmScoreboard.lednJamNumber.Text)
-                   Key(Keys.P)
-                   Key(Keys.M)
-                   Key(Keys.M)
+                   Ui.Key(Keys.P)
+                   Ui.Key(Keys.M)
+                   Ui.Key(Keys.M)
                    Click(frmController.btnPeriodPlus1)
                    Click(frmController.btnJamNumberPlus1)
                    Assert.Equal("3", frmScoreboard.lednPeriod.Text)
                    Assert.Equal("4", frmScoreboard.lednJamNumber.Text)
                    frmScoreboard.hPeriod.Value = "9"
                    frmScoreboard.hJamNumber.Value = "99"
-                   Key(Keys.P)
+                   Ui.Key(Keys.P)
                    Click(frmController.btnJamNumberPlus1)
                    Assert.Equal("9", frmScoreboard.lednPeriod.Text)
                    Assert.Equal("99", frmController.lednJamNumber.Text)
@@ -143,7 +131,7 @@ Public Class GameTests
                    Dim OldCount As String = SBOptions.Text("TimeOutsPerGame")
                    Try
                        SBOptions.Text("TimeOutsPerGame") = "3"
-                       Fresh()
+                       Ui.Fresh()
                        For i As Integer = 1 To 4
                            Click(frmController.btnTOLHomeMinus1)
                        Next
@@ -160,7 +148,7 @@ Public Class GameTests
                        Assert.Equal("5", frmController.lednTOLVisitor.Text)
                    Finally
                        SBOptions.Text("TimeOutsPerGame") = OldCount
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -169,21 +157,21 @@ Public Class GameTests
     <Fact>
     Public Sub TimeOfDay_OnlyWhileClocksStopped()
         Ui.Run(Sub()
-                   Fresh()
+                   Ui.Fresh()
                    Dim Shown As Func(Of String) = Function() CStr((Now.Hour + 11) Mod 12 + 1).PadLeft(2, " "c) & ":" & Now.Minute.ToString.PadLeft(2, "0"c)
                    Dim Before As String = Shown()
-                   Key(Keys.C)
+                   Ui.Key(Keys.C)
                    Ui.Pump(200)
                    Assert.Contains(frmScoreboard.ledtPeriodTime.Text, {Before, Shown()})
-                   Key(Keys.S)
+                   Ui.Key(Keys.S)
                    Assert.False(frmScoreboard.hPeriodTime.Running)
                    Click(frmController.btnClockSwitch)
                    Assert.Equal("30:00", frmScoreboard.ledtPeriodTime.Text)
-                   Key(Keys.S)
-                   Key(Keys.C)
+                   Ui.Key(Keys.S)
+                   Ui.Key(Keys.C)
                    Assert.False(frmScoreboard.ShowClockTime)
                    Assert.False(frmController.btnClockSwitch.Enabled)
-                   Fresh()
+                   Ui.Fresh()
                    Assert.True(frmController.btnClockSwitch.Enabled)
                End Sub)
     End Sub
@@ -206,17 +194,17 @@ Public Class GameTests
     <Fact>
     Public Sub NewGame_AsksThenResets()
         Ui.Run(Sub()
-                   Fresh()
-                   Key(Keys.J)
+                   Ui.Fresh()
+                   Ui.Key(Keys.J)
                    Ui.Pump(1100)
-                   Key(Keys.J)
-                   Key(Keys.Insert)
-                   Key(Keys.P)
-                   Key(Keys.M)
+                   Ui.Key(Keys.J)
+                   Ui.Key(Keys.Insert)
+                   Ui.Key(Keys.P)
+                   Ui.Key(Keys.M)
                    Click(frmController.btnTOLHomeMinus1)
                    frmScoreboard.PenaltyTimeIncrementHome1_KeyDown(Keys.O)
                    Ui.Answer("No")
-                   Key(Keys.N)
+                   Ui.Key(Keys.N)
                    Assert.Equal("1", frmScoreboard.lednScoreHome.Text)
                    Ui.Answer("Yes")
                    Click(frmController.btnNewGame)
@@ -237,21 +225,21 @@ Public Class GameTests
     <Fact>
     Public Sub PeriodClock_AtZeroStopsWithPeriodSound()
         Ui.Run(Sub()
-                   Fresh()
+                   Ui.Fresh()
                    Try
                        ArmEndSounds()
                        frmScoreboard.hPeriodTime.Time = TimeSpan.FromSeconds(1)
-                       Key(Keys.S)
+                       Ui.Key(Keys.S)
                        Ui.Pump(1500)
                        Assert.False(frmScoreboard.hPeriodTime.Running)
                        Assert.Equal("0.0", frmScoreboard.ledtPeriodTime.Text)
                        Assert.True(Played("psEndOfPeriodBuzzer"))
                        Assert.False(Played("psEndOfJamBuzzer"))
-                       Key(Keys.S)
+                       Ui.Key(Keys.S)
                        Assert.False(frmScoreboard.hPeriodTime.Running)
                    Finally
                        StopEndSounds()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -261,11 +249,11 @@ Public Class GameTests
     Public Sub JamClock_AtZeroAndWithPeriodStop()
         Ui.Run(Sub()
                    Dim OldIncrement As String = SBOptions.Text("IncrementJamNumberWhenResetJamClock")
-                   Fresh()
+                   Ui.Fresh()
                    Try
                        ArmEndSounds()
                        frmScoreboard.hJamTime.Time = TimeSpan.FromSeconds(1)
-                       Key(Keys.J)
+                       Ui.Key(Keys.J)
                        Ui.Pump(1500)
                        Assert.False(frmScoreboard.hJamTime.Running)
                        Assert.True(frmScoreboard.hPeriodTime.Running)
@@ -273,16 +261,16 @@ Public Class GameTests
                        Assert.True(Played("psEndOfJamBuzzer"))
                        Assert.False(Played("psEndOfPeriodBuzzer"))
                        SBOptions.Text("IncrementJamNumberWhenResetJamClock") = "0"
-                       Key(Keys.R)
+                       Ui.Key(Keys.R)
                        Assert.Equal("1", frmScoreboard.lednJamNumber.Text)
-                       Key(Keys.J)
-                       Key(Keys.S)
+                       Ui.Key(Keys.J)
+                       Ui.Key(Keys.S)
                        Assert.False(frmScoreboard.hJamTime.Running)
                        Assert.False(frmScoreboard.hPeriodTime.Running)
                    Finally
                        SBOptions.Text("IncrementJamNumberWhenResetJamClock") = OldIncrement
                        StopEndSounds()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -295,11 +283,11 @@ Public Class GameTests
                    Try
                        For Each Delay As String In {"1", "0"}
                            SBOptions.Text("DelayPeriodEndForJamEnd") = Delay
-                           Fresh()
+                           Ui.Fresh()
                            ArmEndSounds()
                            frmScoreboard.hPeriodTime.Time = TimeSpan.FromSeconds(1)
                            frmScoreboard.hJamTime.Time = TimeSpan.FromSeconds(2)
-                           Key(Keys.J)
+                           Ui.Key(Keys.J)
                            Ui.Pump(1400)
                            Assert.False(frmScoreboard.hPeriodTime.Running)
                            Assert.Equal(Delay = "1", frmScoreboard.hJamTime.Running)
@@ -312,7 +300,7 @@ Public Class GameTests
                    Finally
                        SBOptions.Text("DelayPeriodEndForJamEnd") = OldDelay
                        StopEndSounds()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub
@@ -321,22 +309,22 @@ Public Class GameTests
     <Fact>
     Public Sub SettingClockTime_StopsClocksSilently()
         Ui.Run(Sub()
-                   Fresh()
+                   Ui.Fresh()
                    Try
                        ArmEndSounds()
-                       Key(Keys.J)
-                       Key(Keys.R)
+                       Ui.Key(Keys.J)
+                       Ui.Key(Keys.R)
                        Assert.False(frmScoreboard.hJamTime.Running)
                        Assert.True(frmScoreboard.hPeriodTime.Running)
-                       Key(Keys.J)
-                       Key(Keys.T)
+                       Ui.Key(Keys.J)
+                       Ui.Key(Keys.T)
                        Assert.False(frmScoreboard.hJamTime.Running)
                        Assert.False(frmScoreboard.hPeriodTime.Running)
                        Assert.False(Played("psEndOfJamBuzzer"))
                        Assert.False(Played("psEndOfPeriodBuzzer"))
                    Finally
                        StopEndSounds()
-                       Fresh()
+                       Ui.Fresh()
                    End Try
                End Sub)
     End Sub

@@ -104,5 +104,16 @@ Friend Module Ui
         GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(Target, Args)
         GetType(Control).GetMethod("OnKeyUp", Flags).Invoke(Target, Args)
     End Sub
+    ''' <summary>A key pressed and released on the scoreboard, through its own handlers.</summary>
+    Friend Sub Key(ByVal Code As Keys)
+        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Code))
+        frmScoreboard.frmScoreboard_KeyUp(frmScoreboard, New KeyEventArgs(Code))
+    End Sub
+
+    ''' <summary>Game time shown and a new game: clocks stopped, penalties empty.</summary>
+    Friend Sub Fresh()
+        frmScoreboard.NewGame()
+        If frmScoreboard.ShowClockTime Then frmScoreboard.ShowClockTime = False
+    End Sub
 End Module
 End Namespace
