@@ -25,13 +25,13 @@ Namespace MD.Timing
 #End Region
 
 #Region "Constructor"
-        Public Sub New(ByVal Max As TimeSpan)
+        Friend Sub New(ByVal Max As TimeSpan)
             m_tsMax = Max
         End Sub
 #End Region
 
 #Region "Properties"
-        Public Property Time() As TimeSpan
+        Friend Property Time() As TimeSpan
             Get
                 Dim Current As TimeSpan
                 If m_eCountDirection = CountDirectionEnum.Down Then
@@ -47,7 +47,7 @@ Namespace MD.Timing
             End Set
         End Property
 
-        Public Property Running() As Boolean
+        Friend Property Running() As Boolean
             Get
                 Return m_oWatch.IsRunning
             End Get
@@ -62,7 +62,7 @@ Namespace MD.Timing
             End Set
         End Property
 
-        Public Property CountDirection() As CountDirectionEnum
+        Friend Property CountDirection() As CountDirectionEnum
             Get
                 Return m_eCountDirection
             End Get
