@@ -206,28 +206,30 @@ Namespace MD.Common
         End Property
 
         Public Sub PlayOnce()
-            m_IsLooping = False
-            Try
-                m_oPlayer.Load()
-                m_oPlayer.Play()
-            Catch ex As Exception
-                Debug.WriteLine("PlaySound: " & ex.Message)
-            End Try
+            Play(False)
         End Sub
 
         Public Sub PlayLooping()
-            m_IsLooping = True
-            Try
-                m_oPlayer.Load()
-                m_oPlayer.PlayLooping()
-            Catch ex As Exception
-                Debug.WriteLine("PlaySound: " & ex.Message)
-            End Try
+            Play(True)
         End Sub
 
         Public Sub StopPlaying()
             m_oPlayer.Stop()
             m_IsLooping = False
+        End Sub
+
+        Private Sub Play(ByVal Looping As Boolean)
+            m_IsLooping = Looping
+            Try
+                m_oPlayer.Load()
+                If Looping Then
+                    m_oPlayer.PlayLooping()
+                Else
+                    m_oPlayer.Play()
+                End If
+            Catch ex As Exception
+                Debug.WriteLine("PlaySound: " & ex.Message)
+            End Try
         End Sub
     End Class
 
@@ -253,8 +255,8 @@ Namespace MD.Common
 
     ''' <summary>
     ''' Scales a form's controls with its client size, from the bounds and font sizes RecordProps noted. The
-    ''' optional sizes: New's is the client size the noted layout belongs to, StretchProps' the one to scale to;
-    ''' Nothing means the form's client size at that moment.
+    ''' optional sizes of New and StretchProps are Nothing from every caller: the form's client size at that
+    ''' moment is used.
     ''' </summary>
     Public Class Stretch
 
@@ -271,7 +273,6 @@ Namespace MD.Common
         End Class
 
         Private m_oForm As Form
-        Private m_oGivenBaseSize As Size
         Private m_oBaseSize As Size
         ''' <summary>
         ''' The client size last scaled to: ISkipChildControls controls are scaled by the step from it.
@@ -288,11 +289,10 @@ Namespace MD.Common
 #Region "PUBLIC INTERFACE"
         Public Sub New(ByVal TheForm As Form, Optional ByVal BaseSize As Size = Nothing)
             m_oForm = TheForm
-            m_oGivenBaseSize = BaseSize
         End Sub
 
         Public Sub RecordProps()
-            m_oBaseSize = If(m_oGivenBaseSize.IsEmpty, m_oForm.ClientSize, m_oGivenBaseSize)
+            m_oBaseSize = m_oForm.ClientSize
             m_oLastSize = m_oBaseSize
             m_oControls.Clear()
             m_oShapes.Clear()
@@ -304,7 +304,7 @@ Namespace MD.Common
         ''' its children itself) and its noted location; every other control gets its noted bounds scaled.
         ''' </summary>
         Public Sub StretchProps(Optional ByVal ToSize As Size = Nothing)
-            Dim oSize As Size = If(ToSize.IsEmpty, m_oForm.ClientSize, ToSize)
+            Dim oSize As Size = m_oForm.ClientSize
             ' A minimised window has no client area to scale to.
             If oSize.Width = 0 OrElse oSize.Height = 0 Then Exit Sub
             Dim sX As Single = oSize.Width / m_oBaseSize.Width
@@ -327,9 +327,7 @@ Namespace MD.Common
                 End If
             Next
             For Each p As ShapeProps In m_oShapes
-                Dim oBounds As Rectangle = ScaleRectangle(p.Bounds, sX, sY)
-                p.Shape.Location = oBounds.Location
-                p.Shape.Size = oBounds.Size
+                p.Shape.Bounds = ScaleRectangle(p.Bounds, sX, sY)
             Next
             m_oLastSize = oSize
         End Sub
@@ -345,7 +343,7 @@ Namespace MD.Common
                 m_oControls.Add(New ControlProps With {.Control = c, .Bounds = c.Bounds, .FontSize = c.Font.Size})
                 If TypeOf c Is Microsoft.VisualBasic.PowerPacks.ShapeContainer Then
                     For Each s As Microsoft.VisualBasic.PowerPacks.Shape In CType(c, Microsoft.VisualBasic.PowerPacks.ShapeContainer).Shapes
-                        m_oShapes.Add(New ShapeProps With {.Shape = s, .Bounds = New Rectangle(s.Location, s.Size)})
+                        m_oShapes.Add(New ShapeProps With {.Shape = s, .Bounds = s.Bounds})
                     Next
                 End If
                 If Not TypeOf c Is GALRARIX.CommonInterfaces.ISkipChildControls Then
@@ -354,7 +352,7 @@ Namespace MD.Common
             Next
         End Sub
 
-        Private Shared Function ScaleRectangle(ByVal r As Rectangle, ByVal sX As Single, ByVal sY As Single) As Rectangle
+        Friend Shared Function ScaleRectangle(ByVal r As Rectangle, ByVal sX As Single, ByVal sY As Single) As Rectangle
             Return New Rectangle(CInt(r.X * sX), CInt(r.Y * sY), CInt(r.Width * sX), CInt(r.Height * sY))
         End Function
 #End Region
@@ -469,11 +467,9 @@ Namespace MD.Common
         ''' with the size even where a top-level form's own location is left, as Mono passes Size alone).
         ''' </summary>
         Public Shared Sub ScaleShapes(ByVal Container As Microsoft.VisualBasic.PowerPacks.ShapeContainer, ByVal Factor As SizeF, ByVal Specified As BoundsSpecified)
+            If (Specified And BoundsSpecified.Size) = 0 Then Exit Sub
             For Each s As Microsoft.VisualBasic.PowerPacks.Shape In Container.Shapes
-                If (Specified And BoundsSpecified.Size) <> 0 Then
-                    s.Location = New Point(CInt(s.Location.X * Factor.Width), CInt(s.Location.Y * Factor.Height))
-                    s.Size = New Size(CInt(s.Size.Width * Factor.Width), CInt(s.Size.Height * Factor.Height))
-                End If
+                s.Bounds = Stretch.ScaleRectangle(s.Bounds, Factor.Width, Factor.Height)
             Next
         End Sub
 

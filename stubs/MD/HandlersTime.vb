@@ -36,7 +36,7 @@ Namespace MD.Handlers
 #Region "Constructor"
         Public Sub New(ByVal Max As TimeSpan, ByVal ShowHours As Boolean, ByVal PartCount As Integer)
             m_oKeeper = New MD.Timing.TimeKeeper(Max)
-            m_sShown = FormatTime(TimeSpan.Zero, 0, True)
+            ShowTime()
         End Sub
 #End Region
 

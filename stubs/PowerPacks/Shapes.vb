@@ -128,6 +128,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
         Private m_oLocation As Point
         Private m_oSize As New Size(75, 23)
         Private m_oSelectionColor As Color = SystemColors.Highlight
+        Private m_oBorderColor As Color = SystemColors.WindowText
         Private m_oParent As ShapeContainer
 #End Region
 
@@ -170,6 +171,16 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Set
         End Property
 
+        Public Property BorderColor() As Color
+            Get
+                Return m_oBorderColor
+            End Get
+            Set(ByVal value As Color)
+                m_oBorderColor = value
+                Invalidate()
+            End Set
+        End Property
+
         Friend Property Parent() As ShapeContainer
             Get
                 Return m_oParent
@@ -179,10 +190,18 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Set
         End Property
 
-        Protected ReadOnly Property Bounds() As Rectangle
+        ''' <summary>
+        ''' Location and Size together, for drawing and for scaling a shape with its form.
+        ''' </summary>
+        Friend Property Bounds() As Rectangle
             Get
                 Return New Rectangle(m_oLocation, m_oSize)
             End Get
+            Set(ByVal value As Rectangle)
+                m_oLocation = value.Location
+                m_oSize = value.Size
+                Invalidate()
+            End Set
         End Property
 #End Region
 
@@ -230,22 +249,11 @@ Namespace Microsoft.VisualBasic.PowerPacks
         ' The border lies inside Location/Size, so a wide border does not reach past them.
 
 #Region "Fields"
-        Private m_oBorderColor As Color = SystemColors.WindowText
         Private m_lBorderWidth As Integer = 1
         Private m_lCornerRadius As Integer
 #End Region
 
 #Region "Properties"
-        Public Property BorderColor() As Color
-            Get
-                Return m_oBorderColor
-            End Get
-            Set(ByVal value As Color)
-                m_oBorderColor = value
-                Invalidate()
-            End Set
-        End Property
-
         Public Property BorderWidth() As Integer
             Get
                 Return m_lBorderWidth
@@ -276,7 +284,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
             ' The pen is centred on the path, so the path runs half a border width inside the bounds.
             Dim oInner As RectangleF = Bounds
             oInner.Inflate(-m_lBorderWidth / 2.0F, -m_lBorderWidth / 2.0F)
-            Using oPen As New Pen(m_oBorderColor, m_lBorderWidth), oPath As Drawing2D.GraphicsPath = RoundedRectangle(oInner, m_lCornerRadius)
+            Using oPen As New Pen(BorderColor, m_lBorderWidth), oPath As Drawing2D.GraphicsPath = RoundedRectangle(oInner, m_lCornerRadius)
                 g.DrawPath(oPen, oPath)
             End Using
         End Sub
@@ -308,7 +316,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
 #Region "Fields"
         Private m_oFillColor As Color = Color.Transparent
         Private m_eFillStyle As FillStyle = PowerPacks.FillStyle.Transparent
-        Private m_oBorderColor As Color = SystemColors.WindowText
 #End Region
 
 #Region "Properties"
@@ -331,16 +338,6 @@ Namespace Microsoft.VisualBasic.PowerPacks
                 Invalidate()
             End Set
         End Property
-
-        Public Property BorderColor() As Color
-            Get
-                Return m_oBorderColor
-            End Get
-            Set(ByVal value As Color)
-                m_oBorderColor = value
-                Invalidate()
-            End Set
-        End Property
 #End Region
 
 #Region "Drawing"
@@ -358,7 +355,7 @@ Namespace Microsoft.VisualBasic.PowerPacks
                     g.FillEllipse(oBrush, oArea)
                 End Using
             End If
-            Using oPen As New Pen(m_oBorderColor)
+            Using oPen As New Pen(BorderColor)
                 g.DrawEllipse(oPen, oArea)
             End Using
         End Sub
