@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Namespace Roller_Derby_Scoreboard_Pro
 ''' <summary>
 ''' The penalties (J9) and the control screen (J20), and the rules they rest on. The licence check keeps the
@@ -13,17 +11,6 @@ Public Class ControllerTests
         Dim Before As String = Display.Text
         Ui.Pump(1100)
         Return Display.Text <> Before
-    End Function
-
-    ''' <summary>A mouse click on a control, through its own OnMouseClick / OnClick.</summary>
-    Private Shared Sub ClickAt(ByVal Target As Control, ByVal Where As Point)
-        Dim Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-        GetType(Control).GetMethod("OnClick", Flags).Invoke(Target, {EventArgs.Empty})
-        GetType(Control).GetMethod("OnMouseClick", Flags).Invoke(Target, {New MouseEventArgs(MouseButtons.Left, 1, Where.X, Where.Y, 0)})
-    End Sub
-
-    Private Shared Function Centre(ByVal Shape As Microsoft.VisualBasic.PowerPacks.Shape) As Point
-        Return New Point(Shape.Location.X + Shape.Size.Width \ 2, Shape.Location.Y + Shape.Size.Height \ 2)
     End Function
 
     Private Shared Sub SelectFirstRow(ByVal List As DataGridView)
@@ -248,13 +235,13 @@ Public Class ControllerTests
                        Assert.Equal("0", frmScoreboard.lednScoreHome.Text)
 
                        Dim Lit As Color = SBOptions.Color("LeadJammerLights")
-                       ClickAt(Ctl.ShapeContainer2, Centre(Ctl.shpJammerLeadHome))
+                       Ui.ClickShape(Ctl.ShapeContainer2, Ctl.shpJammerLeadHome)
                        Assert.Equal(Lit, frmScoreboard.shpJammerLeadHome.FillColor)
                        Assert.Equal(Lit, Ctl.shpJammerLeadHome.FillColor)
-                       ClickAt(Ctl.ShapeContainer2, Centre(Ctl.shpJammerLeadVisitor))
+                       Ui.ClickShape(Ctl.ShapeContainer2, Ctl.shpJammerLeadVisitor)
                        Assert.Equal(Lit, Ctl.shpJammerLeadVisitor.FillColor)
                        Assert.NotEqual(Lit, Ctl.shpJammerLeadHome.FillColor)
-                       ClickAt(Ctl.lblJammerLead, Point.Empty)
+                       Ui.Click(Ctl.lblJammerLead)
                        Assert.NotEqual(Lit, frmScoreboard.shpJammerLeadVisitor.FillColor)
 
                        Ctl.ActiveControl = Ctl.btnExit

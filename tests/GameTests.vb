@@ -8,14 +8,9 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class GameTests
 
 #Region "Helpers"
-    ''' <summary>
-    ''' A click on a control screen button, as a user can make it: only while the button is enabled. The
-    ''' control screen stays hidden (licence check), so PerformClick, which needs a visible button, can't.
-    ''' </summary>
+    ''' <summary>A click on a control screen button, as a user can make it: only while the button is enabled.</summary>
     Private Shared Sub Click(ByVal Target As Button)
-        If Target.Enabled Then
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
-        End If
+        If Target.Enabled Then Ui.Click(Target)
     End Sub
 
     Private Shared Function Sound(ByVal Field As String) As MD.Common.PlaySound

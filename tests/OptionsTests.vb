@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports GALRARIX.Options
 
 Namespace Roller_Derby_Scoreboard_Pro
@@ -9,21 +8,9 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class OptionsTests
 
 #Region "Helpers"
-    Private Const cApp As String = "Roller Derby Scoreboard Pro"
-
-    ''' <summary>F2 on the scoreboard; Act works the dialog once it is up and closes it.</summary>
-    Private Shared Sub F2(ByVal Act As Action(Of frmOptions))
-        Ui.Later(Sub() Act(frmOptions))
-        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F2))
-    End Sub
-
     ''' <summary>A key pressed in a key select's box, as a user presses it.</summary>
     Private Shared Sub PressIn(ByVal Target As KeySelect, ByVal Key As Keys)
         Ui.Press(Target.Controls.OfType(Of TextBox)().First(), Key)
-    End Sub
-
-    Private Shared Sub Click(ByVal Target As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
     End Sub
 
     Private Shared Function Keep() As OptionStore
@@ -35,7 +22,7 @@ Public Class OptionsTests
     ''' <summary>Puts the options back, saved and applied to both screens by the dialog's OK.</summary>
     Private Shared Sub PutBack(ByVal Saved As OptionStore)
         SBOptions.Copy(Saved)
-        F2(Sub(f) f.btnOk.PerformClick())
+        Ui.F2(Sub(f) f.btnOk.PerformClick())
     End Sub
 
     Private Shared Function Leds(ByVal Root As Control) As List(Of MD.LED.LEDBase)
@@ -77,14 +64,14 @@ Public Class OptionsTests
                            f.tsPeriodHalf.Text = "Half"
                            f.tsPeriodLength.Time = New TimeSpan(0, 20, 0)
                            f.nudTimeOutsPerGame.Value = 2
-                           Click(f.chkStartStopPenaltiesWithJam)
+                           Ui.Click(f.chkStartStopPenaltiesWithJam)
                            f.optBottomDisplayJammersTOL.Checked = True
                        End Sub
                    Try
-                       F2(Sub(f)
-                              Edit(f)
-                              f.btnCancel.PerformClick()
-                          End Sub)
+                       Ui.F2(Sub(f)
+                                 Edit(f)
+                                 f.btnCancel.PerformClick()
+                             End Sub)
                        Assert.Equal(Keys.J, SBOptions("StartStopJamClock"))
                        Assert.Equal(Color.Red.ToArgb, SBOptions.Color("Scores").ToArgb)
                        Assert.Equal("Home Team", SBOptions.Text("TeamNameHome"))
@@ -93,10 +80,10 @@ Public Class OptionsTests
                        Assert.Equal("1", SBOptions.Text("StartStopPenaltiesWithJam"))
                        Assert.Equal("Home Team", frmScoreboard.lblTeamNameHome.Text)
 
-                       F2(Sub(f)
-                              Edit(f)
-                              f.btnOk.PerformClick()
-                          End Sub)
+                       Ui.F2(Sub(f)
+                                 Edit(f)
+                                 f.btnOk.PerformClick()
+                             End Sub)
                        Assert.Equal(Keys.K, SBOptions("StartStopJamClock"))
                        Assert.Equal("4", SBOptions.Text("SelectedThickness"))
                        Assert.Equal("/tmp/Siren.wav", SBOptions.Sound("Buzzer"))
@@ -122,7 +109,7 @@ Public Class OptionsTests
                        Fresh.SoundAdd("Buzzer", "", "")
                        Fresh.TimeAdd("PeriodLength", New TimeSpan(0, 30, 0), "")
                        Fresh.TextAdd("NeverSaved", "kept", "")
-                       Fresh.LoadFromRegistry(cApp)
+                       Fresh.LoadFromRegistry(Ui.AppName)
                        Assert.Equal(Keys.K, Fresh("StartStopJamClock"))
                        Assert.Equal(Color.Blue.ToArgb, Fresh.Color("Scores").ToArgb)
                        Assert.Equal("Rollers", Fresh.Text("TeamNameHome"))
@@ -165,7 +152,7 @@ Public Class OptionsTests
                                     f.btnResetKeys.PerformClick()
                                     f.btnOk.PerformClick()
                                 End Sub)
-                       Click(frmController.btnOptions)
+                       Ui.Click(frmController.btnOptions)
                        Assert.Equal(Keys.K, HornAfterNo)
                        Assert.Equal(Color.Blue.ToArgb, ScoresAfterNo.ToArgb)
                        Assert.Equal(Keys.G, SBOptions("Horn"))
@@ -201,17 +188,17 @@ Public Class OptionsTests
         Ui.Run(Sub()
                    Dim Saved As OptionStore = Keep()
                    Try
-                       F2(Sub(f)
-                              f.TabControl1.SelectedTab = f.TabPage5
-                              f.dsDigitType.Controls.OfType(Of ComboBox)().First().SelectedIndex = MD.LED.LEDTypeEnum.Plain
-                              f.btnOk.PerformClick()
-                          End Sub)
+                       Ui.F2(Sub(f)
+                                 f.TabControl1.SelectedTab = f.TabPage5
+                                 f.dsDigitType.Controls.OfType(Of ComboBox)().First().SelectedIndex = MD.LED.LEDTypeEnum.Plain
+                                 f.btnOk.PerformClick()
+                             End Sub)
                        Dim All As List(Of MD.LED.LEDBase) = Leds(frmScoreboard).Concat(Leds(frmController)).ToList()
                        Assert.True(All.Count >= 20)
                        Assert.All(All, Sub(Led) Assert.Equal(MD.LED.LEDTypeEnum.Plain, Led.DigitType))
                        Dim Fresh As New OptionStore
                        Fresh.DigitTypeAdd("DigitType", MD.LED.LEDTypeEnum.Segments, "")
-                       Fresh.LoadFromRegistry(cApp)
+                       Fresh.LoadFromRegistry(Ui.AppName)
                        Assert.Equal(MD.LED.LEDTypeEnum.Plain, Fresh.DigitType("DigitType"))
                    Finally
                        PutBack(Saved)
@@ -226,11 +213,11 @@ Public Class OptionsTests
     Public Sub KeySelect_RefusesReservedKey()
         Ui.Run(Sub()
                    Dim Shown As Keys
-                   F2(Sub(f)
-                          PressIn(f.ksHorn, Keys.F2)
-                          Shown = f.ksHorn.KeyCode
-                          f.btnOk.PerformClick()
-                      End Sub)
+                   Ui.F2(Sub(f)
+                             PressIn(f.ksHorn, Keys.F2)
+                             Shown = f.ksHorn.KeyCode
+                             f.btnOk.PerformClick()
+                         End Sub)
                    Assert.Equal(Keys.G, Shown)
                    Assert.Equal(Keys.G, SBOptions("Horn"))
                End Sub)

@@ -8,19 +8,10 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class ProgramTests
 
 #Region "Helpers"
-    Private Const cAppName As String = "Roller Derby Scoreboard Pro"
-
     ''' <summary>A scoreboard key, with the focus on a display (keys typed into a name box are not hotkeys).</summary>
     Private Shared Sub Key(ByVal KeyData As Keys)
         frmScoreboard.ActiveControl = frmScoreboard.ledtPeriodTime
-        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(KeyData))
-    End Sub
-
-    ''' <summary>A mouse click on a shape, through its container as a real click goes.</summary>
-    Private Shared Sub ClickShape(ByVal Container As Control, ByVal Shape As Microsoft.VisualBasic.PowerPacks.OvalShape)
-        Dim Centre As Point = Shape.Location + New Size(Shape.Size.Width \ 2, Shape.Size.Height \ 2)
-        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        GetType(Control).GetMethod("OnMouseClick", Flags).Invoke(Container, {New MouseEventArgs(MouseButtons.Left, 1, Centre.X, Centre.Y, 0)})
+        Ui.Key(KeyData)
     End Sub
 
     Private Shared Function TopModal() As Form
@@ -89,12 +80,12 @@ Public Class ProgramTests
                        Assert.Equal({Off, Off}, {Sb.shpJammerLeadHome.FillColor, Sb.shpJammerLeadVisitor.FillColor})
                        Key(Keys.Right)
                        Assert.Equal({Off, Lit}, {Sb.shpJammerLeadHome.FillColor, Sb.shpJammerLeadVisitor.FillColor})
-                       ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadHome)
+                       Ui.ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadHome)
                        Assert.Equal({Lit, Off}, {Sb.shpJammerLeadHome.FillColor, Sb.shpJammerLeadVisitor.FillColor})
                        Key(SBOptions("NoLeadJammer"))
                        Assert.Equal({Off, Off}, {Sb.shpJammerLeadHome.FillColor, Sb.shpJammerLeadVisitor.FillColor})
-                       ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadVisitor)
-                       ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadVisitor)
+                       Ui.ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadVisitor)
+                       Ui.ClickShape(Sb.ShapeContainer2, Sb.shpJammerLeadVisitor)
                        Assert.Equal({Off, Off}, {Sb.shpJammerLeadHome.FillColor, Sb.shpJammerLeadVisitor.FillColor})
 
                        ' With the penalties shown the key does nothing, so Right afterwards lights the visitor.
@@ -253,7 +244,7 @@ Public Class ProgramTests
                    Finally
                        SBOptions.Text("RosterHome") = OldHome
                        SBOptions.Text("RosterVisitor") = OldVisitor
-                       SBOptions.SaveToRegistry(cAppName)
+                       SBOptions.SaveToRegistry(Ui.AppName)
                        ApplyOptions()
                        frmScoreboard.m_lROsterVisitorCurIndex = 0
                        frmScoreboard.txtJammerNameVisitor.Text = ""
@@ -345,7 +336,7 @@ Public Class ProgramTests
                    Dim CheckedAfterClick As Boolean = True
                    Ui.Later(Sub()
                                 frmOptions.TabControl1.SelectedTab = frmOptions.TabPage5
-                                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmOptions.chkShowControlScreen, {EventArgs.Empty})
+                                Ui.Click(frmOptions.chkShowControlScreen)
                                 CheckedAfterClick = frmOptions.chkShowControlScreen.Checked
                                 frmOptions.btnOk.PerformClick()
                             End Sub)
@@ -368,7 +359,7 @@ Public Class ProgramTests
                    Dim Failure As Exception = Nothing
                    Try
                        SBOptions.Text("ShowControlScreen") = "1"
-                       SBOptions.SaveToRegistry(cAppName)
+                       SBOptions.SaveToRegistry(Ui.AppName)
                        Dim Start As New Thread(Sub()
                                                    Try
                                                        Assert.NotSame(UiScoreboard, frmScoreboard)
@@ -376,7 +367,7 @@ Public Class ProgramTests
                                                        ControllerShown = frmController.Visible
                                                        Dim Reread As New GALRARIX.Options.OptionStore
                                                        Reread.TextAdd("ShowControlScreen", "", "")
-                                                       Reread.LoadFromRegistry(cAppName)
+                                                       Reread.LoadFromRegistry(Ui.AppName)
                                                        Stored = Reread.Text("ShowControlScreen")
                                                        frmController.Dispose()
                                                        frmScoreboard.Dispose()
@@ -393,7 +384,7 @@ Public Class ProgramTests
                        Assert.Equal("0", Stored)
                    Finally
                        SBOptions.Copy(Saved)
-                       SBOptions.SaveToRegistry(cAppName)
+                       SBOptions.SaveToRegistry(Ui.AppName)
                    End Try
                End Sub)
     End Sub

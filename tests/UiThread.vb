@@ -11,6 +11,9 @@ Namespace Roller_Derby_Scoreboard_Pro
 ''' belong to the thread that made them. The first run shows the scoreboard, as the program's start does.
 ''' </summary>
 Friend Module Ui
+    ''' <summary>The name the program saves its options and window places under.</summary>
+    Friend Const AppName As String = "Roller Derby Scoreboard Pro"
+
     Private ReadOnly m_oWork As New BlockingCollection(Of Action)
     Private m_oThread As Thread
     Private m_bStarted As Boolean
@@ -108,6 +111,27 @@ Friend Module Ui
     Friend Sub Key(ByVal Code As Keys)
         frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Code))
         frmScoreboard.frmScoreboard_KeyUp(frmScoreboard, New KeyEventArgs(Code))
+    End Sub
+
+    ''' <summary>F2 on the scoreboard; Act works the options dialog once it is up and closes it.</summary>
+    Friend Sub F2(ByVal Act As Action(Of frmOptions))
+        Later(Sub() Act(frmOptions))
+        Key(Keys.F2)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a control through its own OnClick: check boxes and labels have no PerformClick, and a button
+    ''' on the control screen, which stays hidden (licence check), can't take one.
+    ''' </summary>
+    Friend Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A mouse click on a shape, through its container as a real click goes.</summary>
+    Friend Sub ClickShape(ByVal Container As Control, ByVal Shape As Microsoft.VisualBasic.PowerPacks.Shape)
+        Dim Centre As Point = Shape.Location + New Size(Shape.Size.Width \ 2, Shape.Size.Height \ 2)
+        Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        GetType(Control).GetMethod("OnMouseClick", Flags).Invoke(Container, {New MouseEventArgs(MouseButtons.Left, 1, Centre.X, Centre.Y, 0)})
     End Sub
 
     ''' <summary>Game time shown and a new game: clocks stopped, penalties empty.</summary>

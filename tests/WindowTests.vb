@@ -10,8 +10,6 @@ Namespace Roller_Derby_Scoreboard_Pro
 Public Class WindowTests
 
 #Region "Helpers"
-    Private Const cApp As String = "Roller Derby Scoreboard Pro"
-
     Private Shared Sub Raise(ByVal Target As Form, ByVal Handler As String, ByVal e As EventArgs)
         GetType(Form).GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {e})
     End Sub
@@ -43,19 +41,16 @@ Public Class WindowTests
         If Place.IsEmpty Then Exit Sub
         frmScoreboard.WindowState = FormWindowState.Normal
         frmScoreboard.Bounds = Place
-        If Domain.GetData("FullScreen") Then frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F11))
+        If Domain.GetData("FullScreen") Then Ui.Key(Keys.F11)
         Raise(frmScoreboard, "OnFormClosed", New FormClosedEventArgs(CloseReason.UserClosing))
     End Sub
 
     ''' <summary>Sets SaveWindowState as a user does: its box on the options dialog, then OK (saved).</summary>
     Private Shared Sub SaveWindowStateOption(ByVal Value As Boolean)
-        Ui.Later(Sub()
-                     If frmOptions.chkSaveWindowState.Checked <> Value Then
-                         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frmOptions.chkSaveWindowState, {EventArgs.Empty})
-                     End If
-                     frmOptions.btnOk.PerformClick()
-                 End Sub)
-        frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F2))
+        Ui.F2(Sub(f)
+                  If f.chkSaveWindowState.Checked <> Value Then Ui.Click(f.chkSaveWindowState)
+                  f.btnOk.PerformClick()
+              End Sub)
     End Sub
 #End Region
 
@@ -71,19 +66,18 @@ Public Class WindowTests
         Ui.Run(Sub()
                    Dim PrintFile As String = IO.Path.GetTempFileName()
                    Dim Failure As Exception = Nothing
-                   Ui.Later(Sub()
-                                frmOptions.Top = -40
-                                frmOptions.PrintForm1.PrintAction = PrintAction.PrintToFile
-                                frmOptions.PrintForm1.PrintFileName = PrintFile
-                                Ui.Later(Sub() Application.OpenForms.Cast(Of Form)().Last().Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
-                                Try
-                                    frmOptions.btnPrintForm.PerformClick()
-                                Catch ex As Exception
-                                    Failure = ex
-                                End Try
-                                frmOptions.btnCancel.PerformClick()
-                            End Sub)
-                   frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F2))
+                   Ui.F2(Sub(f)
+                             f.Top = -40
+                             f.PrintForm1.PrintAction = PrintAction.PrintToFile
+                             f.PrintForm1.PrintFileName = PrintFile
+                             Ui.Later(Sub() Application.OpenForms.Cast(Of Form)().Last().Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick())
+                             Try
+                                 f.btnPrintForm.PerformClick()
+                             Catch ex As Exception
+                                 Failure = ex
+                             End Try
+                             f.btnCancel.PerformClick()
+                         End Sub)
                    If PrinterSettings.InstalledPrinters.Count = 0 Then
                        Assert.IsType(Of InvalidPrinterException)(Failure)
                        Assert.Contains("PrintDocument.Print", Failure.StackTrace)
@@ -103,9 +97,9 @@ Public Class WindowTests
     Public Sub WindowState_F11Flips_CloseAndStartBringsPlaceBack()
         Ui.Run(Sub()
                    frmScoreboard.ledtPeriodTime.Focus()
-                   frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F11))
+                   Ui.Key(Keys.F11)
                    Assert.Equal(FormBorderStyle.None, frmScoreboard.FormBorderStyle)
-                   frmScoreboard.frmScoreboard_KeyDown(frmScoreboard, New KeyEventArgs(Keys.F11))
+                   Ui.Key(Keys.F11)
                    Assert.Equal(FormBorderStyle.Sizable, frmScoreboard.FormBorderStyle)
 
                    Dim Place As New Rectangle(40, 50, 700, 400)
@@ -155,7 +149,7 @@ Public Class WindowTests
     <Fact>
     Public Sub WindowState_NothingSavedMaximises_FullScreenComesBack_OptionOffIgnoresSaved()
         Ui.Run(Sub()
-                   If GetSetting(cApp, "Scoreboard", "Width") <> "" Then DeleteSetting(cApp, "Scoreboard")
+                   If GetSetting(Ui.AppName, "Scoreboard", "Width") <> "" Then DeleteSetting(Ui.AppName, "Scoreboard")
                    Assert.Equal(FormWindowState.Maximized, StartAgain()(1))
 
                    Dim Place As New Rectangle(40, 50, 700, 400)
@@ -171,7 +165,7 @@ Public Class WindowTests
 
                    StartAgain(Place, True)
                    Assert.Equal(FormBorderStyle.None, StartAgain()(2))
-                   DeleteSetting(cApp, "Scoreboard")
+                   DeleteSetting(Ui.AppName, "Scoreboard")
                End Sub)
     End Sub
 
@@ -188,18 +182,16 @@ Public Class WindowTests
                    Assert.Equal(SBOptions.Color("SelectedElement"), f.MyHighlight.BackColor)
                    Assert.Equal(New Rectangle(f.lednJamNumber.Left - 1, f.lednJamNumber.Top - 1, f.lednJamNumber.Width + 2, 1), f.MyHighlight.Bounds)
                    Try
-                       Ui.Later(Sub()
-                                    frmOptions.udSelectedThickness.Value = 4
-                                    frmOptions.btnOk.PerformClick()
-                                End Sub)
-                       f.frmScoreboard_KeyDown(f, New KeyEventArgs(Keys.F2))
+                       Ui.F2(Sub(o)
+                                 o.udSelectedThickness.Value = 4
+                                 o.btnOk.PerformClick()
+                             End Sub)
                        Assert.Equal(New Rectangle(f.lednJamNumber.Left - 4, f.lednJamNumber.Top - 4, f.lednJamNumber.Width + 8, 4), f.MyHighlight.Bounds)
                    Finally
-                       Ui.Later(Sub()
-                                    frmOptions.udSelectedThickness.Value = 0
-                                    frmOptions.btnOk.PerformClick()
-                                End Sub)
-                       f.frmScoreboard_KeyDown(f, New KeyEventArgs(Keys.F2))
+                       Ui.F2(Sub(o)
+                                 o.udSelectedThickness.Value = 0
+                                 o.btnOk.PerformClick()
+                             End Sub)
                    End Try
                    f.ShapeContainer1.Focus()
                    Assert.False(f.MyHighlight.Visible)

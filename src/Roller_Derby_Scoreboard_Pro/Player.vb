@@ -13,13 +13,10 @@ Public Class Player
 #End Region
 
 #Region " PUBLIC INTERFACE "
-    Public Property Name() As String
+    Public ReadOnly Property Name() As String
         Get
             Return m_sName
         End Get
-        Set(ByVal value As String)
-            m_sName = value
-        End Set
     End Property
 #End Region
 

@@ -32,13 +32,12 @@ Namespace GALRARIX.Options
         End Sub
 
         ''' <summary>
-        ''' Puts every default into the store as well as into its select.
+        ''' Puts every default into its select, whose ColorChanged carries it into the store.
         ''' </summary>
         Public Sub LoadFromDefaults(ByVal Prefix As String)
             m_sPrefix = Prefix
             For Each Pair As KeyValuePair(Of ColorSelect, String) In m_oNames
-                m_oStore.Color(Prefix & Pair.Value) = m_oStore.ColorDefault(Prefix & Pair.Value)
-                Pair.Key.SelectedColor = m_oStore.Color(Prefix & Pair.Value)
+                Pair.Key.SelectedColor = m_oStore.ColorDefault(Prefix & Pair.Value)
             Next
         End Sub
 #End Region

@@ -33,13 +33,12 @@ Namespace GALRARIX.Options
         End Sub
 
         ''' <summary>
-        ''' Puts every default into the store as well as into its select.
+        ''' Puts every default into its select, whose KeyChanged carries it into the store.
         ''' </summary>
         Public Sub LoadFromDefaults(ByVal Prefix As String)
             m_sPrefix = Prefix
             For Each Pair As KeyValuePair(Of KeySelect, String) In m_oNames
-                m_oStore(Prefix & Pair.Value) = m_oStore.KeyDefault(Prefix & Pair.Value)
-                Pair.Key.KeyCode = m_oStore(Prefix & Pair.Value)
+                Pair.Key.KeyCode = m_oStore.KeyDefault(Prefix & Pair.Value)
             Next
         End Sub
 #End Region

@@ -22,7 +22,6 @@ Namespace GALRARIX.Options
             Public Name As String
             Public DefaultValue As Object
             Public Value As Object
-            Public Description As String
         End Class
 
         ''' <summary>
@@ -34,31 +33,31 @@ Namespace GALRARIX.Options
 
 #Region "PUBLIC INTERFACE"
         Public Sub KeyAdd(ByVal Name As String, ByVal DefaultKey As Keys, ByVal Description As String)
-            AddOption(OptionKind.Key, Name, DefaultKey, Description)
+            AddOption(OptionKind.Key, Name, DefaultKey)
         End Sub
 
         Public Sub ColorAdd(ByVal Name As String, ByVal DefaultColor As Color, ByVal Description As String)
-            AddOption(OptionKind.Color, Name, DefaultColor, Description)
+            AddOption(OptionKind.Color, Name, DefaultColor)
         End Sub
 
         Public Sub TextAdd(ByVal Name As String, ByVal DefaultText As String, ByVal Description As String)
-            AddOption(OptionKind.Text, Name, DefaultText, Description)
+            AddOption(OptionKind.Text, Name, DefaultText)
         End Sub
 
         Public Sub PictureAdd(ByVal Name As String, ByVal DefaultPicture As String, ByVal Description As String)
-            AddOption(OptionKind.Picture, Name, DefaultPicture, Description)
+            AddOption(OptionKind.Picture, Name, DefaultPicture)
         End Sub
 
         Public Sub SoundAdd(ByVal Name As String, ByVal DefaultSound As String, ByVal Description As String)
-            AddOption(OptionKind.Sound, Name, DefaultSound, Description)
+            AddOption(OptionKind.Sound, Name, DefaultSound)
         End Sub
 
         Public Sub TimeAdd(ByVal Name As String, ByVal DefaultTime As TimeSpan, ByVal Description As String)
-            AddOption(OptionKind.Time, Name, DefaultTime, Description)
+            AddOption(OptionKind.Time, Name, DefaultTime)
         End Sub
 
         Public Sub DigitTypeAdd(ByVal Name As String, ByVal DefaultType As MD.LED.LEDTypeEnum, ByVal Description As String)
-            AddOption(OptionKind.DigitType, Name, DefaultType, Description)
+            AddOption(OptionKind.DigitType, Name, DefaultType)
         End Sub
 
         ''' <summary>
@@ -148,7 +147,7 @@ Namespace GALRARIX.Options
         Public Sub Copy(ByVal Other As OptionStore)
             m_oOptions.Clear()
             For Each Opt As OptionItem In Other.m_oOptions.Values
-                AddOption(Opt.Kind, Opt.Name, Opt.DefaultValue, Opt.Description)
+                AddOption(Opt.Kind, Opt.Name, Opt.DefaultValue)
                 GetOption(Opt.Kind, Opt.Name).Value = Opt.Value
             Next
             m_oDisallowedKeys = New List(Of Keys)(Other.m_oDisallowedKeys)
@@ -186,15 +185,15 @@ Namespace GALRARIX.Options
 
 #Region "PRIVATE INTERFACE"
         ''' <summary>
-        ''' The option starts at its default. Adding a name again replaces the option.
+        ''' The option starts at its default. Adding a name again replaces the option. The callers'
+        ''' descriptions are not kept: nothing reads them.
         ''' </summary>
-        Private Sub AddOption(ByVal Kind As OptionKind, ByVal Name As String, ByVal DefaultValue As Object, ByVal Description As String)
+        Private Sub AddOption(ByVal Kind As OptionKind, ByVal Name As String, ByVal DefaultValue As Object)
             Dim Opt As New OptionItem
             Opt.Kind = Kind
             Opt.Name = Name
             Opt.DefaultValue = DefaultValue
             Opt.Value = DefaultValue
-            Opt.Description = Description
             m_oOptions(Kind.ToString & "\" & Name) = Opt
         End Sub
 
@@ -203,7 +202,7 @@ Namespace GALRARIX.Options
         ''' </summary>
         Private Sub SetValue(ByVal Kind As OptionKind, ByVal Name As String, ByVal Value As Object)
             If Not m_oOptions.ContainsKey(Kind.ToString & "\" & Name) Then
-                AddOption(Kind, Name, Value, "")
+                AddOption(Kind, Name, Value)
             End If
             GetOption(Kind, Name).Value = Value
         End Sub
