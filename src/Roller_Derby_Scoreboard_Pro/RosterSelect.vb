@@ -32,6 +32,9 @@ Public Class RosterSelect
         cmdChange.Text = m_sChangeButtonText
         cmdEdit.Text = m_sEditButtonText
         cmdClear.Text = m_sClearButtonText
+        ' No file is selected yet, so Edit and None start off.
+        cmdEdit.Enabled = False
+        cmdClear.Enabled = False
 
         UpdateSize()
     End Sub
@@ -55,18 +58,21 @@ Public Class RosterSelect
         Dim frmFileDialog As frmRosterFile
 
         frmFileDialog = New frmRosterFile()
-        If frmFileDialog.ShowDialog() = DialogResult.OK Then
-            ' A new Roster is loaded, so the object that listeners already hold is not
-            ' overwritten.
-            m_oSelectedRoster = New Roster
-            m_oSelectedRoster.FileName = frmFileDialog.RosterFile
-            m_oSelectedRoster.LoadFromFile()
-            ' Editing opens straight after choosing, and EditRoster raises RosterChanged. On
-            ' Cancel nothing changes and no event is raised.
-            EditRoster()
-        End If
-        ' The dialog is disposed whether it returned OK or not.
-        frmFileDialog.Dispose()
+        Try
+            If frmFileDialog.ShowDialog() = DialogResult.OK Then
+                ' A new Roster is loaded, so the object that listeners already hold is not
+                ' overwritten.
+                m_oSelectedRoster = New Roster
+                m_oSelectedRoster.FileName = frmFileDialog.RosterFile
+                m_oSelectedRoster.LoadFromFile()
+                ' Editing opens straight after choosing, and EditRoster raises RosterChanged. On
+                ' Cancel nothing changes and no event is raised.
+                EditRoster()
+            End If
+        Finally
+            ' The dialog is disposed whether it returned OK or not, or loading threw.
+            frmFileDialog.Dispose()
+        End Try
     End Sub
 
     Public Sub EditRoster()
