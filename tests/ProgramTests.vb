@@ -117,7 +117,7 @@ Public Class ProgramTests
                        Sb.m_oRosterVisitor.AddPlayer(New Player("Cy"))
                        Sb.m_oRosterVisitor.AddPlayer(New Player("Di"))
                        Sb.m_lRosterHomeCurIndex = 0
-                       Sb.m_lROsterVisitorCurIndex = 0
+                       Sb.m_lRosterVisitorCurIndex = 0
 
                        Ui.Press(Sb.txtJammerNameHome, Keys.Down)
                        Assert.Equal({"Ann", "Ann"}, {Sb.txtJammerNameHome.Text, frmController.txtJammerNameHome.Text})
@@ -129,7 +129,7 @@ Public Class ProgramTests
                        Sb.m_oRosterHome.LoadFromFile()
                        Sb.m_oRosterVisitor.LoadFromFile()
                        Sb.m_lRosterHomeCurIndex = 0
-                       Sb.m_lROsterVisitorCurIndex = 0
+                       Sb.m_lRosterVisitorCurIndex = 0
                        Sb.txtJammerNameHome.Text = ""
                        Sb.txtJammerNameVisitor.Text = ""
                    End Try
@@ -238,7 +238,7 @@ Public Class ProgramTests
                        Assert.Equal({"Ann", "Bo"}, frmController.cboJammerNameHome.Items.Cast(Of String)())
                        Assert.Equal({"Di"}, frmController.cboJammerNameVisitor.Items.Cast(Of String)())
                        Assert.Equal({"Ann", "Bo"}, frmScoreboard.txtJammerNameHome.AutoCompleteCustomSource.Cast(Of String)())
-                       frmScoreboard.m_lROsterVisitorCurIndex = 0
+                       frmScoreboard.m_lRosterVisitorCurIndex = 0
                        Ui.Press(frmScoreboard.txtJammerNameVisitor, Keys.Down)
                        Assert.Equal("Di", frmScoreboard.txtJammerNameVisitor.Text)
                    Finally
@@ -246,7 +246,7 @@ Public Class ProgramTests
                        SBOptions.Text("RosterVisitor") = OldVisitor
                        SBOptions.SaveToRegistry(Ui.AppName)
                        ApplyOptions()
-                       frmScoreboard.m_lROsterVisitorCurIndex = 0
+                       frmScoreboard.m_lRosterVisitorCurIndex = 0
                        frmScoreboard.txtJammerNameVisitor.Text = ""
                        IO.Directory.Delete(Folder, True)
                    End Try

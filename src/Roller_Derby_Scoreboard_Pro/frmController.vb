@@ -84,9 +84,8 @@ Public Class frmController
     End Sub
 
     Private Sub frmController_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim myScoreBoard As frmScoreboard = frmScoreboard
         ' The closing args are handed to the scoreboard form before this window finishes closing.
-        myScoreBoard.CloseScoreboard(e)
+        frmScoreboard.CloseScoreboard(e)
     End Sub
 
     ''' <summary>
@@ -149,10 +148,9 @@ Public Class frmController
     Private Sub frmController_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         ' This fixes bug where the spacebar would trigger stop/start of the period clock, and the prog loses focus, 
         ' so the KeyUp event is never triggered. This fixes the issue in the controller
-        Dim myScoreBoard As frmScoreboard = frmScoreboard
         ' Forwarded without the input-field check that KeyDown uses, so a key release always
         ' reaches the scoreboard.
-        myScoreBoard.frmScoreboard_KeyUp(sender, e)
+        frmScoreboard.frmScoreboard_KeyUp(sender, e)
     End Sub
 
     Private Sub frmController_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -280,9 +278,8 @@ Public Class frmController
 
 	Private Sub btnNewGame_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewGame.Click
 		' When new game clicked, prompt
-		Dim bClear As MsgBoxResult = MsgBox("Are you sure you want to clear all values and start a new game?", vbYesNo, "Start new game?")
 		' Only an explicit Yes clears the game. Closing the box leaves everything unchanged.
-		If bClear = MsgBoxResult.Yes Then frmScoreboard.NewGame()
+		If MsgBox("Are you sure you want to clear all values and start a new game?", vbYesNo, "Start new game?") = MsgBoxResult.Yes Then frmScoreboard.NewGame()
     End Sub
 
 #Region "Textboxes - Jammer Names"
@@ -291,7 +288,7 @@ Public Class frmController
     End Sub
 
     Private Sub txtJammerNameVisitor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtJammerNameVisitor.KeyDown
-        frmScoreboard.UpdateJammerName(txtJammerNameVisitor, frmScoreboard.m_oRosterVisitor, frmScoreboard.m_lROsterVisitorCurIndex, e.KeyCode)
+        frmScoreboard.UpdateJammerName(txtJammerNameVisitor, frmScoreboard.m_oRosterVisitor, frmScoreboard.m_lRosterVisitorCurIndex, e.KeyCode)
     End Sub
 #End Region
 

@@ -75,14 +75,14 @@ Public Class frmOptions
         psTeamLogoVisitor.Picture = PageOptionStore.Picture("TeamLogoVisitor")
         ' The roster is read from its file here. Only the file name is kept in the options, as
         ' RosterChanged shows.
-        Dim Roster1 As New Roster
-        Roster1.FileName = PageOptionStore.Text("RosterHome")
-        Roster1.LoadFromFile()
-        rsRosterHome.Roster = Roster1
-        Dim Roster2 As New Roster
-        Roster2.FileName = PageOptionStore.Text("RosterVisitor")
-        Roster2.LoadFromFile()
-        rsRosterVisitor.Roster = Roster2
+        Dim RosterHome As New Roster
+        RosterHome.FileName = PageOptionStore.Text("RosterHome")
+        RosterHome.LoadFromFile()
+        rsRosterHome.Roster = RosterHome
+        Dim RosterVisitor As New Roster
+        RosterVisitor.FileName = PageOptionStore.Text("RosterVisitor")
+        RosterVisitor.LoadFromFile()
+        rsRosterVisitor.Roster = RosterVisitor
         ssBuzzer.Sound = PageOptionStore.Sound("Buzzer")
         ssHorn.Sound = PageOptionStore.Sound("Horn")
         ssEndOfPeriod.Sound = PageOptionStore.Sound("EndOfPeriod")
@@ -109,7 +109,7 @@ Public Class frmOptions
         ' Only "1" selects Jammers and TOL. Empty or any other text falls back to Penalties, whose
         ' handler then writes 0 to the store.
         Select Case PageOptionStore.Text("BottomDisplay")
-            Case "1"
+            Case CStr(BottomDisplayEnum.JammersTOL)
                 optBottomDisplayJammersTOL.Checked = True
             Case Else
                 optBottomDisplayPenalties.Checked = True
@@ -128,18 +128,14 @@ Public Class frmOptions
     End Sub
 
     Private Sub btnResetKeys_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetKeys.Click
-        Dim Ret As MsgBoxResult
-        Ret = MsgBox("Are you sure you want to reset all keys?", MsgBoxStyle.Question Or vbYesNo, "Reset All Keys?")
-        If Ret = MsgBoxResult.Yes Then
+        If MsgBox("Are you sure you want to reset all keys?", MsgBoxStyle.Question Or vbYesNo, "Reset All Keys?") = MsgBoxResult.Yes Then
             ' Resets only the key selects. Nothing is saved unless the dialog closes with OK.
             KeyT.LoadFromDefaults("")
         End If
     End Sub
 
     Private Sub btnResetColors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResetColors.Click
-        Dim Ret As MsgBoxResult
-        Ret = MsgBox("Are you sure you want to reset all colors?", MsgBoxStyle.Question Or vbYesNo, "Reset All Colors?")
-        If Ret = MsgBoxResult.Yes Then
+        If MsgBox("Are you sure you want to reset all colors?", MsgBoxStyle.Question Or vbYesNo, "Reset All Colors?") = MsgBoxResult.Yes Then
             ColorT.LoadFromDefaults("")
         End If
     End Sub
@@ -273,13 +269,13 @@ Public Class frmOptions
     ''' </summary>
     Private Sub optBottomDisplayPenalties_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optBottomDisplayPenalties.CheckedChanged
         If optBottomDisplayPenalties.Checked Then
-            PageOptionStore.Text("BottomDisplay") = 0
+            PageOptionStore.Text("BottomDisplay") = CStr(BottomDisplayEnum.Penalties)
         End If
     End Sub
 
     Private Sub optBottomDisplayJammersTOL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optBottomDisplayJammersTOL.CheckedChanged
         If optBottomDisplayJammersTOL.Checked Then
-            PageOptionStore.Text("BottomDisplay") = 1
+            PageOptionStore.Text("BottomDisplay") = CStr(BottomDisplayEnum.JammersTOL)
         End If
     End Sub
 

@@ -41,7 +41,7 @@ Private m_oCover As New MD.Common.RedrawCover(Me)
     ''' Index 0 means a blank jammer name. Indexes 1 to PlayerCount are roster entries.
     ''' </summary>
     Friend m_lRosterHomeCurIndex As Long = 0
-    Friend m_lROsterVisitorCurIndex As Long = 0
+    Friend m_lRosterVisitorCurIndex As Long = 0
     Private mShowClockTime As Boolean
     Private m_SuppressedPeriodEndSound As Boolean  'In the case of a wrap up
     ''' <summary>
@@ -766,7 +766,7 @@ Private m_oCover As New MD.Common.RedrawCover(Me)
         SBOptions.ColorAdd("TOL", Color.Red, "")
 
         '-- Text --
-        SBOptions.TextAdd("SelectedThickness", CStr(0), "")
+        SBOptions.TextAdd("SelectedThickness", "0", "")
         SBOptions.TextAdd("TeamNameHome", "Home Team", "")
         SBOptions.TextAdd("TeamNameVisitor", "Visitor Team", "")
         SBOptions.PictureAdd("TeamLogoHome", "", "")
@@ -783,17 +783,17 @@ Private m_oCover As New MD.Common.RedrawCover(Me)
         SBOptions.TimeAdd("PenaltyTimeIncrementAmount", New System.TimeSpan(0, 1, 0), "")
 
         SBOptions.TextAdd("ShowControlScreen", CStr(0), "")
-        SBOptions.TextAdd("StartStopPenaltiesWithJam", CStr(1), "")
-        SBOptions.TextAdd("DelayPeriodEndForJamEnd", CStr(1), "")
-        SBOptions.TextAdd("IncrementJamNumberWhenResetJamClock", CStr(1), "")
+        SBOptions.TextAdd("StartStopPenaltiesWithJam", "1", "")
+        SBOptions.TextAdd("DelayPeriodEndForJamEnd", "1", "")
+        SBOptions.TextAdd("IncrementJamNumberWhenResetJamClock", "1", "")
 
-        SBOptions.TextAdd("TimeOutsPerGame", CStr(3), "")
+        SBOptions.TextAdd("TimeOutsPerGame", "3", "")
 
         SBOptions.TextAdd("RosterHome", "", "")
         SBOptions.TextAdd("RosterVisitor", "", "")
 
         SBOptions.TextAdd("BottomDisplay", CStr(BottomDisplayEnum.Penalties), "")
-        SBOptions.TextAdd("SaveWindowState", CStr(1), "")
+        SBOptions.TextAdd("SaveWindowState", "1", "")
 
         SBOptions.TextAdd("PeriodHalf", "Period", "")
 
@@ -890,10 +890,10 @@ Private m_oCover As New MD.Common.RedrawCover(Me)
     Public Sub NewGame()
         hPeriodTime.Time = SBOptions.Time("PeriodLength")
         hJamTime.Time = SBOptions.Time("JamLength")
-        hScoreH.Value = CStr(0)
-        hScoreV.Value = CStr(0)
-        hJamNumber.Value = CStr(1)
-        hPeriod.Value = CStr(1)
+        hScoreH.Value = "0"
+        hScoreV.Value = "0"
+        hJamNumber.Value = "1"
+        hPeriod.Value = "1"
         ' Val turns a non-numeric TimeOutsPerGame into 0 time outs.
         hTolH.Value = CStr(Val(SBOptions.Text("TimeOutsPerGame")))
         hTolV.Value = CStr(Val(SBOptions.Text("TimeOutsPerGame")))
@@ -1152,7 +1152,7 @@ Private m_oCover As New MD.Common.RedrawCover(Me)
     End Sub
 
     Private Sub txtJammerNameVisitor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtJammerNameVisitor.KeyDown
-        UpdateJammerName(txtJammerNameVisitor, m_oRosterVisitor, m_lROsterVisitorCurIndex, e.KeyCode)
+        UpdateJammerName(txtJammerNameVisitor, m_oRosterVisitor, m_lRosterVisitorCurIndex, e.KeyCode)
     End Sub
 
     ''' <summary>
