@@ -1,6 +1,6 @@
 Namespace Roller_Derby_Scoreboard_Pro
 ''' <summary>
-''' The penalties (J9) and the control screen (J20), and the rules they rest on. The licence check keeps the
+''' The penalties and the control screen, and the rules they rest on. The licence check keeps the
 ''' control screen off, so the tests that need it show it themselves and hide it again.
 ''' </summary>
 Public Class ControllerTests
@@ -19,7 +19,7 @@ Public Class ControllerTests
 #End Region
 
 #Region "Penalties"
-    ''' <summary>J9: O on a penalty display adds the increment, I starts and stops it counting down, Back empties it; the control screen's New / Edit / Save / Delete fill, edit and empty a slot.</summary>
+    ''' <summary>O on a penalty display adds the increment, I starts and stops it counting down, Back empties it; the control screen's New / Edit / Save / Delete fill, edit and empty a slot.</summary>
     <Fact>
     Public Sub Penalties_KeysAndListButtons()
         Ui.Run(Sub()
@@ -61,7 +61,7 @@ Public Class ControllerTests
                End Sub)
     End Sub
 
-    ''' <summary>J9 rule (PenaltyTimeIncrement_KeyDown): an empty slot gets one PenaltyTimeIncrementAmount, a filled one gains one, and a running penalty keeps running.</summary>
+    ''' <summary>Rule (PenaltyTimeIncrement_KeyDown): an empty slot gets one PenaltyTimeIncrementAmount, a filled one gains one, and a running penalty keeps running.</summary>
     <Fact>
     Public Sub PenaltyIncrement_AddsAmountAndKeepsRunning()
         Ui.Run(Sub()
@@ -86,7 +86,7 @@ Public Class ControllerTests
                End Sub)
     End Sub
 
-    ''' <summary>J9 rule (SetJamRunning, SetPeriodRunning, SetPenaltiesRunning): penalties start and stop with the jam when StartStopPenaltiesWithJam is on, with the period clock when off, and only while the penalties display is shown.</summary>
+    ''' <summary>Rule (SetJamRunning, SetPeriodRunning, SetPenaltiesRunning): penalties start and stop with the jam when StartStopPenaltiesWithJam is on, with the period clock when off, and only while the penalties display is shown.</summary>
     <Fact>
     Public Sub Penalties_FollowJamOrPeriodByOption()
         Ui.Run(Sub()
@@ -124,7 +124,7 @@ Public Class ControllerTests
                End Sub)
     End Sub
 
-    ''' <summary>J9 rule (EditingPenalty / EditorTaken): both teams share the edit field and Save; the team that started editing last is the only one Save writes to.</summary>
+    ''' <summary>Rule (EditingPenalty / EditorTaken): both teams share the edit field and Save; the team that started editing last is the only one Save writes to.</summary>
     <Fact>
     Public Sub PenaltyEditField_SharedByBothTeams()
         Ui.Run(Sub()
@@ -160,7 +160,7 @@ Public Class ControllerTests
 #End Region
 
 #Region "Control screen"
-    ''' <summary>J20: the control screen, once shown, mirrors the scoreboard, its clock buttons start, stop, reset and set both clocks, keys pressed on it act on the game, and Help centres over it.</summary>
+    ''' <summary>The control screen, once shown, mirrors the scoreboard, its clock buttons start, stop, reset and set both clocks, keys pressed on it act on the game, and Help centres over it.</summary>
     <Fact>
     Public Sub ControlScreen_MirrorsAndButtonsAct()
         Ui.Run(Sub()
@@ -212,7 +212,7 @@ Public Class ControllerTests
                End Sub)
     End Sub
 
-    ''' <summary>J20 rule (frmController): the jammer name boxes and lamps act on both screens, keys typed in a name box are no shortcuts, and Exit asks first (No keeps the program).</summary>
+    ''' <summary>Rule (frmController): the jammer name boxes and lamps act on both screens, keys typed in a name box are no shortcuts, and Exit asks first (No keeps the program).</summary>
     <Fact>
     Public Sub ControlScreen_JammersLampsAndExit()
         Ui.Run(Sub()

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 Namespace Roller_Derby_Scoreboard_Pro
 ''' <summary>
-''' The game keys and control screen buttons (J2-J6, J10-J12) and the clock rules they rest on.
+''' The game keys and control screen buttons and the clock rules they rest on.
 ''' End sounds are seen through their PlaySound: one set looping shows a PlayOnce as IsLooping False.
 ''' </summary>
 Public Class GameTests
@@ -33,7 +33,7 @@ Public Class GameTests
 #End Region
 
 #Region "Jobs"
-    ''' <summary>J2: S starts the period clock counting down and stops it; T puts the period length back.</summary>
+    ''' <summary>S starts the period clock counting down and stops it; T puts the period length back.</summary>
     <Fact>
     Public Sub PeriodClock_StartStopReset()
         Ui.Run(Sub()
@@ -50,7 +50,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J3: J starts the jam and the period with it and stops only the jam; R puts the jam length back and steps the jam number.</summary>
+    ''' <summary>J starts the jam and the period with it and stops only the jam; R puts the jam length back and steps the jam number.</summary>
     <Fact>
     Public Sub JamClock_StartStopReset()
         Ui.Run(Sub()
@@ -70,7 +70,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J4: Insert / Delete and the controller's +1 / -1 step the scores, kept within 0..999.</summary>
+    ''' <summary>Insert / Delete and the controller's +1 / -1 step the scores, kept within 0..999.</summary>
     <Fact>
     Public Sub Scores_StepWithinRange()
         Ui.Run(Sub()
@@ -94,7 +94,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J5: P / M and the controller's +1 / -1 step period (1..9) and jam number (1..99).</summary>
+    ''' <summary>P / M and the controller's +1 / -1 step period (1..9) and jam number (1..99).</summary>
     <Fact>
     Public Sub PeriodAndJamNumber_StepWithinRange()
         Ui.Run(Sub()
@@ -119,7 +119,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J6: the controller's +1 / -1 step time outs left within 0..9; a new game sets TimeOutsPerGame.</summary>
+    ''' <summary>The controller's +1 / -1 step time outs left within 0..9; a new game sets TimeOutsPerGame.</summary>
     <Fact>
     Public Sub TimeOutsLeft_StepWithinRangeAndNewGameSetsThem()
         Ui.Run(Sub()
@@ -148,7 +148,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J10: C and the Clock switch show the time of day on the period display, only while both clocks are stopped.</summary>
+    ''' <summary>C and the Clock switch show the time of day on the period display, only while both clocks are stopped.</summary>
     <Fact>
     Public Sub TimeOfDay_OnlyWhileClocksStopped()
         Ui.Run(Sub()
@@ -171,7 +171,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J11: holding B / G loops the buzzer / horn; releasing stops it.</summary>
+    ''' <summary>Holding B / G loops the buzzer / horn; releasing stops it.</summary>
     <Fact>
     Public Sub BuzzerAndHorn_LoopWhileHeld()
         Ui.Run(Sub()
@@ -185,7 +185,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J12: N and New Game ask; No keeps the game, Yes resets clocks, scores, numbers, time outs and penalties.</summary>
+    ''' <summary>N and New Game ask; No keeps the game, Yes resets clocks, scores, numbers, time outs and penalties.</summary>
     <Fact>
     Public Sub NewGame_AsksThenResets()
         Ui.Run(Sub()
@@ -216,7 +216,7 @@ Public Class GameTests
 #End Region
 
 #Region "Clock rules"
-    ''' <summary>J2 rule (TimeTicked): at 0:00 the period clock stops with the end-of-period sound only; at 0:00 it does not start.</summary>
+    ''' <summary>Rule (TimeTicked): at 0:00 the period clock stops with the end-of-period sound only; at 0:00 it does not start.</summary>
     <Fact>
     Public Sub PeriodClock_AtZeroStopsWithPeriodSound()
         Ui.Run(Sub()
@@ -239,7 +239,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J3 rule (SetJamRunning, TimeTicked, JamClockReset): at 0:00 the jam stops with the end-of-jam sound and the period runs on; stopping the period stops the jam; R leaves the jam number when IncrementJamNumberWhenResetJamClock is off.</summary>
+    ''' <summary>Rule (SetJamRunning, TimeTicked, JamClockReset): at 0:00 the jam stops with the end-of-jam sound and the period runs on; stopping the period stops the jam; R leaves the jam number when IncrementJamNumberWhenResetJamClock is off.</summary>
     <Fact>
     Public Sub JamClock_AtZeroAndWithPeriodStop()
         Ui.Run(Sub()
@@ -270,7 +270,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J3 rule (m_SuppressedPeriodEndSound): with DelayPeriodEndForJamEnd on, a period ending in a jam waits for the jam's end, which plays the period sound; with it off, the period end stops the jam at once with the period sound only.</summary>
+    ''' <summary>Rule (m_SuppressedPeriodEndSound): with DelayPeriodEndForJamEnd on, a period ending in a jam waits for the jam's end, which plays the period sound; with it off, the period end stops the jam at once with the period sound only.</summary>
     <Fact>
     Public Sub PeriodEnd_WaitsForJamWhenDelayed()
         Ui.Run(Sub()
@@ -300,7 +300,7 @@ Public Class GameTests
                End Sub)
     End Sub
 
-    ''' <summary>J2/J3 rule (TimeChanged): setting a clock's time stops it silently; the period's stops the jam too, the jam's leaves the period running.</summary>
+    ''' <summary>Rule (TimeChanged): setting a clock's time stops it silently; the period's stops the jam too, the jam's leaves the period running.</summary>
     <Fact>
     Public Sub SettingClockTime_StopsClocksSilently()
         Ui.Run(Sub()

@@ -2,7 +2,7 @@ Imports GALRARIX.Options
 
 Namespace Roller_Derby_Scoreboard_Pro
 ''' <summary>
-''' The options dialog (J13, J23), the clock direction select (J22) and the option store rules they rest on:
+''' The options dialog, the clock direction select and the option store rules they rest on:
 ''' the working copy, save and load through the registry, and the refusal of a reserved key.
 ''' </summary>
 Public Class OptionsTests
@@ -37,7 +37,7 @@ Public Class OptionsTests
 
 #Region "Jobs"
     ''' <summary>
-    ''' J13: a setting on every tab edits a working copy: Cancel leaves the options and screens as they were;
+    ''' A setting on every tab edits a working copy: Cancel leaves the options and screens as they were;
     ''' OK puts them in the options, on both screens and in the registry (read back by a fresh store built
     ''' as frmScoreboard_Load builds SBOptions: defaults added, then LoadFromRegistry).
     ''' </summary>
@@ -124,7 +124,7 @@ Public Class OptionsTests
     End Sub
 
     ''' <summary>
-    ''' J13: Reset all keys / Reset all colours (opened from the control screen's Options button) put the
+    ''' Reset all keys / Reset all colours (opened from the control screen's Options button) put the
     ''' defaults back after a Yes only; No keeps the edits.
     ''' </summary>
     <Fact>
@@ -164,7 +164,7 @@ Public Class OptionsTests
                End Sub)
     End Sub
 
-    ''' <summary>J22: Down / Up picked in the list or set by ClockDirectionSetting; one ClockDirectionChanged each.</summary>
+    ''' <summary>Down / Up picked in the list or set by ClockDirectionSetting; one ClockDirectionChanged each.</summary>
     <Fact>
     Public Sub ClockDirectionSelect_OneEventPerChange()
         Ui.Run(Sub()
@@ -182,7 +182,7 @@ Public Class OptionsTests
                End Sub)
     End Sub
 
-    ''' <summary>J23: the digit type picked in Options is taken by every LED display on both screens after OK, and kept.</summary>
+    ''' <summary>The digit type picked in Options is taken by every LED display on both screens after OK, and kept.</summary>
     <Fact>
     Public Sub DigitType_OkSetsEveryLed()
         Ui.Run(Sub()
@@ -208,7 +208,7 @@ Public Class OptionsTests
 #End Region
 
 #Region "Rules"
-    ''' <summary>Rule (J13): a reserved key (frmScoreboard.DisallowedKeys) pressed in a key select is refused; the old key stays.</summary>
+    ''' <summary>Rule: a reserved key (frmScoreboard.DisallowedKeys) pressed in a key select is refused; the old key stays.</summary>
     <Fact>
     Public Sub KeySelect_RefusesReservedKey()
         Ui.Run(Sub()

@@ -58,8 +58,8 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J7 lead jammer"
-    ''' <summary>J7: Left / Right / L and clicks on the lamps light one lamp; the same side again turns it off; only with Jammers and TOL shown.</summary>
+#Region "Lead jammer"
+    ''' <summary>Left / Right / L and clicks on the lamps light one lamp; the same side again turns it off; only with Jammers and TOL shown.</summary>
     <Fact>
     Public Sub LeadJammer_KeysAndClicksLightOneLamp()
         Ui.Run(Sub()
@@ -103,8 +103,8 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J8 jammer names"
-    ''' <summary>J8: Down / Up in the jammer boxes take names from each team's roster; the name shows on both screens.</summary>
+#Region "Jammer names"
+    ''' <summary>Down / Up in the jammer boxes take names from each team's roster; the name shows on both screens.</summary>
     <Fact>
     Public Sub JammerNames_UpDownTakeRosterNamesOnBothScreens()
         Ui.Run(Sub()
@@ -136,7 +136,7 @@ Public Class ProgramTests
                End Sub)
     End Sub
 
-    ''' <summary>J8 rule: Down walks 0,1,..,n,0 and Up backwards; an index past a shrunk roster and an empty roster give blank or the last; another key resets the index and keeps the typed text.</summary>
+    ''' <summary>Rule: Down walks 0,1,..,n,0 and Up backwards; an index past a shrunk roster and an empty roster give blank or the last; another key resets the index and keeps the typed text.</summary>
     <Fact>
     Public Sub JammerNames_WalkWrapsThroughBlank()
         Ui.Run(Sub()
@@ -170,7 +170,7 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J15 rosters"
+#Region "Rosters"
     ''' <summary>Roster rule: one name a line; no file yet gives an empty roster; LoadFromFile replaces the players.</summary>
     <Fact>
     Public Sub Roster_FileHoldsOneNameALine()
@@ -193,7 +193,7 @@ Public Class ProgramTests
                End Sub)
     End Sub
 
-    ''' <summary>J15: Options, roster Change: New and Open in frmRosterFile, players added (a duplicate refused) and removed in frmRosterEdit, saved to the .roster files and loaded into the jammer lists.</summary>
+    ''' <summary>Options, roster Change: New and Open in frmRosterFile, players added (a duplicate refused) and removed in frmRosterEdit, saved to the .roster files and loaded into the jammer lists.</summary>
     <Fact>
     Public Sub Rosters_ChangedInOptions_SavedAndLoadedIntoJammerLists()
         Ui.Run(Sub()
@@ -254,8 +254,8 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J16 help"
-    ''' <summary>J16: F1 and the controller's Help show the help window centred over the screen that is up.</summary>
+#Region "Help"
+    ''' <summary>F1 and the controller's Help show the help window centred over the screen that is up.</summary>
     <Fact>
     Public Sub Help_CentredOverTheScreenThatIsUp()
         Ui.Run(Sub()
@@ -282,8 +282,8 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J19 close"
-    ''' <summary>J19: closing either window asks; No keeps the program; the closing that Yes starts (Application.Exit) asks no more.</summary>
+#Region "Close"
+    ''' <summary>Closing either window asks; No keeps the program; the closing that Yes starts (Application.Exit) asks no more.</summary>
     <Fact>
     Public Sub Close_AsksAndNoKeepsTheProgram()
         Ui.Run(Sub()
@@ -317,8 +317,8 @@ Public Class ProgramTests
     End Sub
 #End Region
 
-#Region "J21 licence check"
-    ''' <summary>J21: unregistered, the trial runs with the control screen off; Ctrl+Alt+Shift+R shows no nag; the Options check box refuses the control screen.</summary>
+#Region "Licence check"
+    ''' <summary>Unregistered, the trial runs with the control screen off; Ctrl+Alt+Shift+R shows no nag; the Options check box refuses the control screen.</summary>
     <Fact>
     Public Sub Licence_TrialRunsWithTheControlScreenOff()
         Ui.Run(Sub()
@@ -347,7 +347,7 @@ Public Class ProgramTests
                End Sub)
     End Sub
 
-    ''' <summary>J21 rule: a stored ShowControlScreen "1" is reset (and saved) at start, so the control screen stays off. The start runs on a thread of its own, where My.Forms makes fresh forms.</summary>
+    ''' <summary>Rule: a stored ShowControlScreen "1" is reset (and saved) at start, so the control screen stays off. The start runs on a thread of its own, where My.Forms makes fresh forms.</summary>
     <Fact>
     Public Sub Licence_StoredControlScreenIsResetAtStart()
         Ui.Run(Sub()

@@ -4,7 +4,7 @@ Imports System.Threading
 Namespace Roller_Derby_Scoreboard_Pro
 Public Class StartTests
     ''' <summary>
-    ''' J1: a start of its own (a new thread gets new My.Forms, as a new run of the program does): the splash
+    ''' A start of its own (a new thread gets new My.Forms, as a new run of the program does): the splash
     ''' closes by itself and the scoreboard shows its defaults.
     ''' </summary>
     <Fact>

@@ -3,7 +3,7 @@ Imports System.Reflection
 
 Namespace Roller_Derby_Scoreboard_Pro
 ''' <summary>
-''' The windows: printing the key settings (J14), window state (J17), stretch and highlight (J18) and the forms'
+''' The windows: printing the key settings, window state, stretch and highlight and the forms'
 ''' resources. Starting the program again runs in a fresh AppDomain: its own My.Forms and options, the same
 ''' registry, as a second start of the program has.
 ''' </summary>
@@ -56,7 +56,7 @@ Public Class WindowTests
 
 #Region "Jobs"
     ''' <summary>
-    ''' J14: Print on the Key Settings tab shows the print dialog, and its OK sends the dialog's client area
+    ''' Print on the Key Settings tab shows the print dialog, and its OK sends the dialog's client area
     ''' through System.Drawing.Printing (into a file, not on paper). Printers are a device: where none is
     ''' installed, as here, the print goes as far as PrintDocument.Print, which finds no printer. The dialog is
     ''' partly off the screen, as when the scoreboard window is smaller than it.
@@ -90,7 +90,7 @@ Public Class WindowTests
     End Sub
 
     ''' <summary>
-    ''' J17: F11 flips the scoreboard to full screen (no border) and back; a window closed at a size and place
+    ''' F11 flips the scoreboard to full screen (no border) and back; a window closed at a size and place
     ''' comes back there when the program starts again (SaveWindowState is on by default).
     ''' </summary>
     <Fact>
@@ -111,7 +111,7 @@ Public Class WindowTests
     End Sub
 
     ''' <summary>
-    ''' J18: resizing the scoreboard scales its controls, fonts and shapes with it, and the highlight frame
+    ''' Resizing the scoreboard scales its controls, fonts and shapes with it, and the highlight frame
     ''' around the focused LED follows the LED.
     ''' </summary>
     <Fact>
